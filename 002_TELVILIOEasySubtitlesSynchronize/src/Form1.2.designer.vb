@@ -1,0 +1,63 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RecynchButton As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TabPageManualFPS As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents RecynchTimeBT2 As System.Windows.Forms.Button
+    Friend WithEvents RecynchTimeBT1 As System.Windows.Forms.Button
+    Friend WithEvents RecynchTime2 As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents RecynchSub2 As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents RecynchButton2 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents RecynchTime1 As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents RecynchSub1 As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents RecynchFromCB As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents RecynchToCB As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents ExtendButton As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ExtendSpinEdit As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabPageRepair As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents RepairCheckEdit8 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RepairCheckEdit7 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RepairCheckEdit5 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RepairCheckEdit6 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RepairCheckEdit4 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RepairCheckEdit3 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RepairCheckEdit2 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RepairCheckEdit1 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ChangeStartTimeBT As System.Windows.Forms.Button
+    Friend WithEvents RecynchTimeBT3 As System.Windows.Forms.Button
+    Friend WithEvents RecynchTime3 As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents RecynchSub3 As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents RecynchTimeBT4 As System.Windows.Forms.Button
+    Friend WithEvents RecynchTime4 As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents RecynchSub4 As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents RecynchLabel4 As System.Windows.Forms.Label
+    Friend WithEvents RecynchLabel3 As System.Windows.Forms.Label
+    Friend WithEvents RecynchLabel2 As System.Windows.Forms.Label
+    Friend WithEvents RecynchLabel1 As System.Windows.Forms.Label
+    Friend WithEvents RecynchMove As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RecynchSuggestRate As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RepairButton As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents InfoButton As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents ReplaceNewText As System.Windows.Forms.TextBox
+    Friend WithEvents ReplaceOldText As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents TabPageFind As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents ResultsTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FindButton As DevExpress.XtraEditors.SimpleButton
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FindTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Adjust2SpinEdit As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents Adjust1SpinEdit As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents Adjust1TimeEdit As DevExpress.XtraEditors.TimeEdit
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AdjustTime2BT As System.Windows.Forms.Button
+    Friend WithEvents AdjustTime1BT As System.Windows.Forms.Button
+    Friend WithEvents VolumeTrackBar As DevExpress.XtraEditors.ZoomTrackBarControl
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UndoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents InsertNewSubtitleAboveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertNewSubtitleBelowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveSubtitlesFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RepairAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DeleteSubtitleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertNewSubtitleAboveToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RepairCheckEdit9 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MergeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SplitSubtitlesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoToTheNextErrorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoToThePreviousErrorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents VideoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PlayPauseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StopToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoTo4ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoTo4SecToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoToTheToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents GoToPreviousSubtitleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoTo10SubtitlesBelowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoTo10SubtitlesAboveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoTo50SubtitlesBelowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoTo50SubtitlesAboveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+End Class

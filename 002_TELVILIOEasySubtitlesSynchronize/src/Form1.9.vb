@@ -1,0 +1,247 @@
+Partial Public Class Form1
+   Inherits System.Windows.Forms.Form
+
+#Region "DelegatesSubs"
+
+   Private Delegate Sub CurrentPosition(ByVal s As Double)
+
+#End Region
+
+#Region "DelegatesGeneral"
+
+   Private Delegate Sub TrackBarPosition(ByVal s As Integer)
+
+   Private Delegate Sub CommandLineOpenDelagate()
+   Private Delegate Sub StopVideoDelegate()
+   Private Delegate Sub returnVersionDelegate(ByVal response As String)
+
+#End Region
+
+   Private Sub InitiateDownloadDG()
+
+      Me.DownloadDG.AutoGenerateColumns = False
+      Me.DownloadDG.ReadOnly = True
+      Me.DownloadDG.Columns.Clear()
+
+      Me.DownloadDG.GridColor = System.Drawing.Color.SaddleBrown
+      Me.DownloadDG.RowHeadersWidth = 10
+      Me.DownloadDG.ColumnHeadersDefaultCellStyle.Font = _
+         New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular)
+      Me.DownloadDG.ColumnHeadersDefaultCellStyle.BackColor = Color.Goldenrod
+      Me.DownloadDG.RowHeadersDefaultCellStyle.BackColor = Color.Goldenrod
+
+      Dim defaultRowStyle As New DataGridViewCellStyle()
+      defaultRowStyle.ForeColor = Color.Black
+      defaultRowStyle.SelectionForeColor = Color.Red
+      defaultRowStyle.SelectionBackColor = Color.Bisque
+      defaultRowStyle.BackColor = Color.NavajoWhite
+      Me.DownloadDG.RowsDefaultCellStyle = defaultRowStyle
+
+      Dim starts As New DataGridViewTextBoxColumn()
+      starts.DataPropertyName = "MovieName"
+      starts.HeaderText = "Movie"
+      starts.Width = 108
+      starts.DefaultCellStyle.BackColor = Color.Bisque
+      Me.DownloadDG.Columns.Add(starts)
+
+      Dim text As New DataGridViewTextBoxColumn()
+      text.DataPropertyName = "SubFileName"
+      text.HeaderText = "Subs Filename"
+      text.Width = 254
+      text.DefaultCellStyle.BackColor = Color.Bisque
+      Me.DownloadDG.Columns.Add(text)
+
+      Dim year As New DataGridViewTextBoxColumn()
+      year.DataPropertyName = "MovieYear"
+      year.HeaderText = "Year"
+      year.Width = 40
+      Me.DownloadDG.Columns.Add(year)
+
+      Dim lan As New DataGridViewTextBoxColumn()
+      lan.DataPropertyName = "SubLanguageID"
+      lan.HeaderText = "Lan"
+      lan.Width = 30
+      Me.DownloadDG.Columns.Add(lan)
+
+      Dim meth As New DataGridViewTextBoxColumn()
+      meth.DataPropertyName = "SubFormat"
+      meth.HeaderText = "Type"
+      meth.Width = 38
+      Me.DownloadDG.Columns.Add(meth)
+
+      Dim times As New DataGridViewTextBoxColumn()
+      times.DataPropertyName = "SubDownloadsCnt"
+      times.HeaderText = "Down"
+      times.Width = 45
+      Me.DownloadDG.Columns.Add(times)
+
+      Dim rate As New DataGridViewTextBoxColumn()
+      rate.DataPropertyName = "SubRating"
+      rate.HeaderText = "Rate"
+      rate.Width = 40
+      Me.DownloadDG.Columns.Add(rate)
+
+      Dim tim As New DataGridViewTextBoxColumn()
+      tim.DataPropertyName = "SubSumCD"
+      tim.HeaderText = "CD"
+      tim.Width = 30
+      Me.DownloadDG.Columns.Add(tim)
+
+      Dim tex As New DataGridViewTextBoxColumn()
+      tex.DataPropertyName = "MatchedBy"
+      tex.HeaderText = "Matched"
+      tex.Width = 62
+      Me.DownloadDG.Columns.Add(tex)
+
+      Me.DownloadDG.ContextMenuStrip = SearchContextMenuStrip
+
+   End Sub
+
+   Private Sub Label26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label26.Click, Label25.Click
+      Try
+         Process.Start("http://www.opensubtitles.org/")
+         Process.Start("http://www.program-home.example/2009/10/blog-post.html")
+      Catch ex As Exception
+         MessageBox.Show(ex.Message, "Error while opening the default web browser", _
+            MessageBoxButtons.OK, MessageBoxIcon.Error)
+      End Try
+   End Sub
+
+   Public Function DownloadSubtitle(ByVal index As Integer) As Byte()
+      Try
+
+         Dim client As New System.Net.WebClient()
+         Dim array As Byte() = client.DownloadData(results.Subtitles(index).ZipDownloadLink)
+         Return array
+      Catch ex As Exception
+         MsgBox(ex.Message)
+         Return Nothing
+      End Try
+   End Function
+
+
+   Private Sub DownloadSubtitlesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadSubtitlesToolStripMenuItem.Click
+
+      If Me.DownloadDG.CurrentRow Is Nothing Then Return
+      Dim index As Integer = Me.DownloadDG.CurrentRow.Index
+
+      Try
+
+         Cursor = Cursors.WaitCursor
+         Dim fileName As String = ""
+         Dim contents As String = ""
+         If Me.m_SubsContents.ContainsKey(Me.results.Subtitles(index).IDSubtitleFile) Then
+            fileName = Me.results.Subtitles(index).SubFileName
+            contents = Me.m_SubsContents.Item(Me.results.Subtitles(index).IDSubtitleFile).contents
+         Else
+            Dim file As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(DownloadSubtitle(index))
+            Try
+               Dim e_ As Ionic.Zip.ZipEntry
+               For Each e_ In file
+                  If e_.FileName = Me.results.Subtitles(index).SubFileName Then
+
+
+                     fileName = Me.results.Subtitles(index).SubFileName
+
+
+                     Dim ms As New System.IO.MemoryStream
+                     e_.Extract(ms)
+                     Dim sr As New System.IO.StreamReader(ms, System.Text.Encoding.Default)
+                     sr.BaseStream.Position = 0
+                     contents = sr.ReadToEnd
+                     sr.Close()
+                     sr.Dispose()
+                     ms.Close()
+                     ms.Dispose()
+                     Me.DownloadDG.CurrentRow.Cells(1).Style.ForeColor = Color.Green
+
+                     Me.m_SubsContents.Add(Me.results.Subtitles(index).IDSubtitleFile, New SubsContents(Me.results.Subtitles(index).IDSubMovieFile, fileName, contents))
+
+
+                     If Me.m_SubsContents.Count > 20 Then
+                        Me.m_SubsContents.Remove(Me.m_SubsContents.First.Key)
+                     End If
+                     Exit For
+                  End If
+                  Cursor = Cursors.WaitCursor
+               Next
+            Finally
+               If Not file Is Nothing Then TryCast(file, IDisposable).Dispose()
+            End Try
+
+
+         End If
+
+
+         If contents.Trim = "" Then
+
+         Else
+
+            Dim path As String = ""
+            Try
+               If Not TELVILIOVideo.Path Is Nothing Then
+
+                  path = TELVILIOVideo.Path
+               End If
+            Catch ex As Exception
+
+            End Try
+
+            If path.Trim = "" Then
+
+               path = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
+            End If
+
+
+            OpenSubtitlesFile(path & "\" & fileName, contents)
+
+         End If
+
+      Catch ex As Exception
+
+         MessageBox.Show(ex.Message, "Error reading subtitles from opensubtitles.org", _
+            MessageBoxButtons.OK, MessageBoxIcon.Error)
+      End Try
+      Cursor = Cursors.Default
+
+
+   End Sub
+
+   Private Sub DownloadFromOpensubtitlesgrToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadFromOpensubtitlesorgToolStripMenuItem.Click
+      If Me.DownloadDG.CurrentRow Is Nothing Then Return
+
+      Try
+
+         Dim link As Uri = Nothing
+         If Not Uri.TryCreate(Me.results.Subtitles(Me.DownloadDG.CurrentRow.Index).SubtitlesLink, UriKind.Absolute, link) _
+            OrElse (link.Scheme <> Uri.UriSchemeHttp AndAlso link.Scheme <> Uri.UriSchemeHttps) Then
+            Throw New ArgumentException("The subtitles page address is not a web address.")
+         End If
+         Process.Start(link.AbsoluteUri)
+         Me.DownloadDG.CurrentRow.Cells(1).Style.ForeColor = Color.Blue
+
+      Catch ex As Exception
+         MessageBox.Show(ex.Message, "Error while opening the default web browser", _
+            MessageBoxButtons.OK, MessageBoxIcon.Error)
+      End Try
+   End Sub
+
+
+   Private Sub ClearAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearAllToolStripMenuItem.Click
+
+      StopVideo()
+      stopTimer()
+      SubtitlesDG.Columns.Clear()
+      SubtitlesDG.DataSource = Nothing
+      m_workingProj.Subtitles.ClearSubs()
+
+      m_workingProj = New Subtitles.WorkingProjectClass
+      TELVILIOVideo = New Video.VideoClass
+      SubtitlesDG.Columns.Clear()
+      SubtitlesDG.Refresh()
+      InfoLabel.Text = ""
+
+
+   End Sub
+
+End Class

@@ -295,4 +295,9 @@ Public Enum VideoState
     Stoped
     Playing
     Paused
+    [Stop] = Stoped
+    Stopped = Stoped
+    None = Stoped
+    Pause = Paused
+    Mute = Paused
 End Enum

@@ -72,7 +72,7 @@ Public Class SettingsClass
         If SettingsClass.EncodingRead Is System.Text.Encoding.UTF32 Then ds.Tables("Settings").Rows(0)("EncodingRead") = "UTF32"
         If SettingsClass.EncodingRead Is System.Text.Encoding.UTF7 Then ds.Tables("Settings").Rows(0)("EncodingRead") = "UTF7"
         If SettingsClass.EncodingRead Is System.Text.Encoding.UTF8 Then ds.Tables("Settings").Rows(0)("EncodingRead") = "UTF8"
-        If SettingsClass.EncodingRead Is System.Text.Encoding.BigEndianUnicode Then ds.Tables("Settings").Rows(0)("EncodingRead") = "BigEndianUnicode"
+        If SettingsClass.EncodingRead Is System.Text.Encoding.BigEndianUnicode Then ds.Tables("Settings").Rows(0)("EncodingRead") = "Unicode Big Endian"
 
         If SettingsClass.EncodingWrite Is System.Text.Encoding.Default Then ds.Tables("Settings").Rows(0)("EncodingWrite") = "Default"
         If SettingsClass.EncodingWrite Is System.Text.Encoding.ASCII Then ds.Tables("Settings").Rows(0)("EncodingWrite") = "ASCII"
@@ -80,7 +80,7 @@ Public Class SettingsClass
         If SettingsClass.EncodingWrite Is System.Text.Encoding.UTF32 Then ds.Tables("Settings").Rows(0)("EncodingWrite") = "UTF32"
         If SettingsClass.EncodingWrite Is System.Text.Encoding.UTF7 Then ds.Tables("Settings").Rows(0)("EncodingWrite") = "UTF7"
         If SettingsClass.EncodingWrite Is System.Text.Encoding.UTF8 Then ds.Tables("Settings").Rows(0)("EncodingWrite") = "UTF8"
-        If SettingsClass.EncodingWrite Is System.Text.Encoding.BigEndianUnicode Then ds.Tables("Settings").Rows(0)("EncodingWrite") = "BigEndianUnicode"
+        If SettingsClass.EncodingWrite Is System.Text.Encoding.BigEndianUnicode Then ds.Tables("Settings").Rows(0)("EncodingWrite") = "Unicode Big Endian"
 
 
         ds.Tables("Settings").Rows(0)("DurationPerCharacter") = SettingsClass.DurationPerCharacter
@@ -213,7 +213,7 @@ Public Class SettingsClass
     ''' </summary>
     Public Shared Function getDefaultSettingsFile() As String
         Dim str As String = ""
-        str += "  <?xml version=""1.0"" standalone=""yes""?>"
+        str += "<?xml version=""1.0"" standalone=""yes""?>"
         str += "  <Editor>"
         str += "  <Settings>"
         str += "  <EncodingRead>Default</EncodingRead>"
@@ -226,6 +226,10 @@ Public Class SettingsClass
         str += "  <MaxLengthOneLine>50</MaxLengthOneLine>"
         str += "  <FirstTime>1</FirstTime>"
         str += "  <VideoAutoPlay>1</VideoAutoPlay>"
+        str += "  <SeasonEpisodeType>1</SeasonEpisodeType>"
+        str += "  <WorldsSeparator>+</WorldsSeparator>"
+        str += "  <FirstFromVideo>1</FirstFromVideo>"
+        str += "  <Gap>20000</Gap>"
         str += "  </Settings>"
         str += "  </Editor>"
 

@@ -456,7 +456,7 @@ Namespace Subtitles
             For index As Integer = 0 To m_subtitles.Count - 1
                 CurrentDo = Subtitle(index)
                 ' CInt rounds half to even. "|" is written even when Line2 is empty.
-                str1.Append("{" & CInt(CurrentDo.StartPosition / SubsRate) & "}{" & CInt(CurrentDo.EndPosition / SubsRate) & "}-" & CurrentDo.Line1 & "|" & CurrentDo.Line2)
+                str1.Append("{" & CInt(CurrentDo.StartPosition / SubsRate) & "}{" & CInt(CurrentDo.EndPosition / SubsRate) & "}" & CurrentDo.Line1 & "|" & CurrentDo.Line2)
                 str1.Append(ControlChars.CrLf)
             Next index
         End If

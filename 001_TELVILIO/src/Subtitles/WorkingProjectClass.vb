@@ -153,7 +153,7 @@ Namespace Subtitles
             ' index 10 and leaves the originals untouched.
             Dim NumberOfSubtitles As Integer = Me.Subtitles.Count - 1
             For i As Integer = 0 To T.Count - 1
-                Me.Subtitles.AddSubtile(SubtitleClass.Clone(T.Item(i)))
+                Me.Subtitles.AddSubtile(SubtitleClass.Clone(T.Subtitle(i)))
             Next
             Me.Subtitles.ChangeStart(Merge_StartPosition, NumberOfSubtitles + 1)
             T = Nothing
@@ -267,7 +267,6 @@ Namespace Subtitles
     End Class
 
 
-End Namespace
 
 #Region " Enumerators "
 
@@ -284,7 +283,15 @@ Public Enum Errors
     EmptySubtitle
     InvalidSubtitle
     OutOfVideoDuration
+    None = NoError
+    Overlap = OverlapingSub
+    Large = LargeSub
+    Empty = EmptySubtitle
+    Invalid = InvalidSubtitle
+    OutOfRange = OutOfVideoDuration
 End Enum
 
 
 #End Region
+
+End Namespace

@@ -1,0 +1,46 @@
+Imports System.Reflection
+
+''' <summary>
+''' Closes every modal window (message boxes and dialogs) that the code under test opens, answering
+''' with Answer, and keeps the caption and texts of each in Shown.
+''' </summary>
+Public Module UI
+    Public Shown As New List(Of String)
+    Public Answer As DialogResult = DialogResult.OK
+    ''' <summary>Called with each modal window before it is closed; may fill it in.</summary>
+    Public OnDialog As Action(Of Form)
+
+    Public Sub Run(ByVal action As Action)
+        Shown.Clear()
+        Dim closer As New Timer With {.Interval = 50}
+        AddHandler closer.Tick, Sub() CloseDialogs()
+        closer.Start()
+        Try
+            action()
+        Finally
+            closer.Stop()
+            closer.Dispose()
+            OnDialog = Nothing
+            Answer = DialogResult.OK
+        End Try
+    End Sub
+
+    Private Sub CloseDialogs()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal OrElse f.DialogResult <> DialogResult.None Then Continue For
+            Dim texts As New List(Of String) From {f.Text}
+            For Each fi As FieldInfo In f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+                If fi.FieldType Is GetType(String) Then texts.Add(CStr(fi.GetValue(f)))
+            Next
+            Shown.Add(String.Join(" | ", texts))
+            If OnDialog IsNot Nothing Then OnDialog(f)
+            f.DialogResult = Answer
+        Next
+    End Sub
+
+    Public Function TempDir() As String
+        Dim d As String = Path.Combine(Path.GetTempPath(), "telvilio-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+End Module

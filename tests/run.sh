@@ -1,0 +1,8 @@
+#!/usr/bin/env bash
+# Builds the solution and runs every test under Mono and Xvfb.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+dotnet build TELVILIO.slnx -nologo -v quiet
+cd tests/bin/Debug/net48
+MONO_IOMAP=all xvfb-run -a -s "-noreset -screen 0 1280x1024x24" \
+  mono xunit.console.exe TELVILIO.Tests.dll -parallel none -noappdomain "$@"

@@ -4,5 +4,5 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build TELVILIO.slnx -nologo -v quiet
 cd tests/bin/Debug/net48
-MONO_IOMAP=all xvfb-run -a -s "-noreset -screen 0 1280x1024x24" \
+MONO_IOMAP=all MONO_REGISTRY_PATH="$(mktemp -d)" xvfb-run -a -s "-noreset -screen 0 1280x1024x24" \
   mono xunit.console.exe TELVILIO.Tests.dll -parallel none -noappdomain "$@"

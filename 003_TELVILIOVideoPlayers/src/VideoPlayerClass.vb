@@ -10,7 +10,7 @@ Public Class VideoPlayerClass
         MyBase.New()
     End Sub
 
-    Public Sub PlayerInisialization()
+    Public Sub PlayerInisialization() Implements IVideoViewer.PlayerInisialization
         Me.windowlessVideo = False
         Me.fullScreen = False
         Me.Ctlenabled = True
@@ -19,7 +19,7 @@ Public Class VideoPlayerClass
         MyBase.uiMode = "none"
     End Sub
 
-    Public Sub PlayPauseVideo(ByVal play As Boolean)
+    Public Sub PlayPauseVideo(ByVal play As Boolean) Implements IVideoViewer.PlayPauseVideo
         If play Then
             MyBase.Ctlcontrols.play()
         Else
@@ -28,33 +28,33 @@ Public Class VideoPlayerClass
         Thread.Sleep(10)
     End Sub
 
-    Public Sub PlayVideo(ByVal playlistposition As Integer)
+    Public Sub PlayVideo(ByVal playlistposition As Integer) Implements IVideoViewer.PlayVideo
         MyBase.Ctlcontrols.play()
     End Sub
 
-    Public Sub StopVideo()
+    Public Sub StopVideo() Implements IVideoViewer.StopVideo
         MyBase.Ctlcontrols.stop()
     End Sub
 
-    Public Sub ToggleMute()
+    Public Sub ToggleMute() Implements IVideoViewer.ToggleMute
         MyBase.settings.mute = Not MyBase.settings.mute
     End Sub
 
-    Public Function isMute() As Boolean
+    Public Function isMute() As Boolean Implements IVideoViewer.isMute
         Return MyBase.settings.mute
     End Function
 
-    Public Sub setVolume(ByVal vol As Integer)
+    Public Sub setVolume(ByVal vol As Integer) Implements IVideoViewer.setVolume
         MyBase.settings.volume = vol
     End Sub
 
-    Public Sub MoveRelative(Optional ByVal ms As Double = 0)
+    Public Sub MoveRelative(Optional ByVal ms As Double = 0) Implements IVideoViewer.MoveRelative
         If Me.Position + ms >= 0 And Me.Position + ms < 1 Then
             MyBase.Ctlcontrols.currentPosition = (Me.Position + ms) / 1000
         End If
     End Sub
 
-    Public Function getDuration() As Double
+    Public Function getDuration() As Double Implements IVideoViewer.getDuration
         Dim dur As Double
 
         Try
@@ -68,7 +68,7 @@ Public Class VideoPlayerClass
         Return dur
     End Function
 
-    Public Function getFPS() As Double
+    Public Function getFPS() As Double Implements IVideoViewer.getFPS
         Try
 
         Catch ex As Exception
@@ -78,13 +78,13 @@ Public Class VideoPlayerClass
         Return 0
     End Function
 
-    Public Function Position() As Double
+    Public Function Position() As Double Implements IVideoViewer.Position
         ' The control works in seconds and this class in milliseconds, so 2.5 s is returned as
         ' 2500.
         Return MyBase.Ctlcontrols.currentPosition * 1000
     End Function
 
-    Public Sub setPosition(ByVal ms As Double)
+    Public Sub setPosition(ByVal ms As Double) Implements IVideoViewer.setPosition
         ' Milliseconds go back to seconds here, so 1500 becomes 1.5.
         MyBase.Ctlcontrols.currentPosition = ms / 1000
     End Sub

@@ -134,7 +134,7 @@ Partial Public Class Form1
             fileName = Me.results.Subtitles(index).SubFileName
             contents = Me.m_SubsContents.Item(Me.results.Subtitles(index).IDSubtitleFile).contents
          Else
-            Dim file As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(DownloadSubtitle(index))
+            Dim file As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(New System.IO.MemoryStream(DownloadSubtitle(index)))
             Try
                Dim e_ As Ionic.Zip.ZipEntry
                For Each e_ In file

@@ -1,0 +1,46 @@
+Imports System.Reflection
+Imports TELVILIO.EasySubtitlesSynchronizer
+
+''' <summary>Starts the program's main form as the program does and reaches its handlers.</summary>
+Public Module Program
+    Public ReadOnly Folder As String = Path.GetDirectoryName(Application.ExecutablePath)
+
+    ''' <summary>
+    ''' Shows a new Form1 (Form1_Load runs). The test runner's own arguments reach Form1 as a
+    ''' command line, so it reports "TELVILIO.Tests.dll" as a subtitles file it cannot open.
+    ''' </summary>
+    Public Function StartForm() As Form1
+        TELVILIO.EasySubtitlesSynchronizer.My.Settings.TimesToSupport = 0
+        Dim f As New Form1()
+        UI.Run(Sub()
+                   f.Show()
+                   WaitFor(Function() UI.Shown.Count > 0)
+               End Sub)
+        Assert.Contains("Error loading Sutitles file", UI.Shown.Single())
+        Return f
+    End Function
+
+    ''' <summary>Pumps the message loop until the condition holds (at most 10 s).</summary>
+    Public Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim watch = Diagnostics.Stopwatch.StartNew()
+        Do Until condition() OrElse watch.ElapsedMilliseconds > 10000
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>Calls a private member of the form, e.g. a handler.</summary>
+    Public Function Inv(ByVal f As Form, ByVal name As String, ParamArray args() As Object) As Object
+        Dim m As MethodInfo = f.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).First(Function(x) x.Name = name AndAlso x.GetParameters().Length = args.Length)
+        Try
+            Return m.Invoke(f, args)
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    ''' <summary>Calls a handler with (sender, EventArgs.Empty), inside UI.Run so its message boxes are closed.</summary>
+    Public Sub Click(ByVal f As Form, ByVal handler As String)
+        UI.Run(Sub() Inv(f, handler, f, EventArgs.Empty))
+    End Sub
+End Module

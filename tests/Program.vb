@@ -44,3 +44,31 @@ Public Module Program
         UI.Run(Sub() Inv(f, handler, f, EventArgs.Empty))
     End Sub
 End Module
+
+Public Module Sample
+    ''' <summary>
+    ''' 22 subtitles 2.5 s apart: 5 overlaps 6, 8 is too long, a 30 s gap before 12, 15 is short,
+    ''' every third has a second line.
+    ''' </summary>
+    Public Function TwentyTwo() As Object()
+        Dim subs As New List(Of Object)
+        Dim start As Integer = 2000
+        For i As Integer = 1 To 22
+            Dim text As String = "Line number " & i
+            If i = 8 Then text = "This is a very long line of subtitle text that goes on and on, and on further"
+            If i Mod 3 = 0 Then text &= "|second line"
+            If i = 12 Then start += 30000
+            subs.AddRange({start, start + If(i = 5, 4000, If(i = 15, 300, 2000)), text})
+            start += 2500
+        Next
+        Return subs.ToArray()
+    End Function
+
+    ''' <summary>Writes the sample as Show.Name.S01E05.srt in a new folder and opens it in the form.</summary>
+    Public Function OpenSample(ByVal f As Form1) As String
+        Dim file As String = Path.Combine(UI.TempDir(), "Show.Name.S01E05.srt")
+        IO.File.WriteAllText(file, SrtText(vbCrLf, TwentyTwo()))
+        UI.Run(Sub() Inv(f, "OpenSubtitlesFile", file, ""))
+        Return file
+    End Function
+End Module

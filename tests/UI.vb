@@ -25,18 +25,31 @@ Public Module UI
         End Try
     End Sub
 
+    Private ReadOnly Handled As New HashSet(Of Form)
+
     Private Sub CloseDialogs()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse f.DialogResult <> DialogResult.None Then Continue For
+            If Not f.Modal OrElse f.DialogResult <> DialogResult.None OrElse Not Handled.Add(f) Then Continue For
             Dim texts As New List(Of String) From {f.Text}
             For Each fi As FieldInfo In f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
                 If fi.FieldType Is GetType(String) Then texts.Add(CStr(fi.GetValue(f)))
             Next
             Shown.Add(String.Join(" | ", texts))
             If OnDialog IsNot Nothing Then OnDialog(f)
-            f.DialogResult = Answer
+            If f.DialogResult = DialogResult.None AndAlso f.Visible Then f.DialogResult = Answer
         Next
     End Sub
+
+    ''' <summary>Answers a file dialog with the path, as a user who types it and presses Open or Save.</summary>
+    Public Function FileDialogAnswer(ByVal file As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim name As ComboBox = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
+                   Dim ok As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save")
+                   If name Is Nothing OrElse ok Is Nothing Then Return
+                   name.Text = file
+                   ok.PerformClick()
+               End Sub
+    End Function
 
     Public Function TempDir() As String
         Dim d As String = Path.Combine(Path.GetTempPath(), "telvilio-" & Guid.NewGuid().ToString("N"))

@@ -114,9 +114,10 @@ Partial Public Class Form1
     Private Sub formatGrid()
         SubtitlesDG.Columns.Clear()
         SubtitlesDG.DataSource = Nothing
+        ' The grid generates no columns of its own: only the hand-built columns below bind to the
+        ' list.
+        SubtitlesDG.AutoGenerateColumns = False
         SubtitlesDG.DataSource = m_workingProj.Subtitles.SubtitlesList
-        ' Assigning DataSource makes the grid generate its own columns, so they are cleared again
-        ' here before the hand-built columns are added against the same bound list.
         SubtitlesDG.Columns.Clear()
 
         Me.SubtitlesDG.GridColor = System.Drawing.Color.SaddleBrown
@@ -547,7 +548,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub TabControl1_TabIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.TabIndexChanged
+    Private Sub TabControl1_TabIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.TabIndexChanged, TabControl1.SelectedPageChanged
         If TabControl1.SelectedTabPage.Name = "TabPageChangeStart" Then
             setValue_ChangeStartTimeEdit()
         End If

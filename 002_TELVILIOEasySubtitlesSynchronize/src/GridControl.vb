@@ -55,12 +55,11 @@ Public Class TimeEditCell
     End Sub
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As System.Windows.Forms.DataGridViewCellStyle)
-        ' Set the value of the editing control to the current cell value.
-        Call MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
-
         ' The cast relies on EditType, which makes the grid create a TimeEditEditingControl for
-        ' this cell.
+        ' this cell. The text box cell's own initialisation is not called: it would put a text
+        ' box of its own in place of this editor.
         Dim _dateEditingControl As TimeEditEditingControl = CType(DataGridView.EditingControl, TimeEditEditingControl)
+        _dateEditingControl.EditingControlDataGridView = DataGridView
 
         ' The cell's format string becomes the editor's edit mask, so one string controls both
         ' display and accepted input.

@@ -764,6 +764,13 @@ Namespace DevExpress.XtraTab
             End Set
         End Property
 
+        Public Event SelectedPageChanged As EventHandler
+
+        Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
+            MyBase.OnSelectedIndexChanged(e)
+            RaiseEvent SelectedPageChanged(Me, e)
+        End Sub
+
         Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
             MyBase.OnControlAdded(e)
             If e.Control Is m_chosen Then SelectedTab = m_chosen

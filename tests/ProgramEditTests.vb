@@ -54,3 +54,94 @@ Public Class ProgramEditTests
         Assert.Equal("Changed", Subs(0).Line1)
     End Sub
 End Class
+
+<Collection("UI")>
+Public Class ProgramFileTests
+    Implements IDisposable
+
+    Private ReadOnly f As Form1 = StartForm()
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub() f.Close())
+    End Sub
+
+    Private ReadOnly Property Subs As SubtitlesClass
+        Get
+            Return Form1.m_workingProj.Subtitles
+        End Get
+    End Property
+
+    <Fact> Public Sub SavesSavesAsSubAndStartsNew()
+        Dim file As String = OpenSample(f)
+        Subs(0).Line1 = "Edited"
+        Click(f, "SaveSubtitlesFileToolStripMenuItem_Click")
+        Assert.Contains("saved successfully", UI.Shown.Last())
+        Assert.Contains("Edited", IO.File.ReadAllText(file))
+        Assert.Equal("Repair and Synchronization by", Subs(Subs.Count - 1).Line1)
+
+        Dim other As String = Path.Combine(Path.GetDirectoryName(file), "copy.sub")
+        UI.Answer = DialogResult.Yes
+        UI.OnDialog = Sub(d)
+                          If TypeOf d Is RateForm Then CType(d, RateForm).OKButton.PerformClick() Else UI.FileDialogAnswer(other)(d)
+                      End Sub
+        Click(f, "SaveSubtitleFileToolStripMenuItem_Click")
+        Assert.StartsWith("{50}{100}Edited|", IO.File.ReadAllText(other))
+        Assert.Equal(other, Subs.FullFileName)
+
+        Click(f, "NewSubtitlesFileToolStripMenuItem_Click")
+        Assert.Equal(1, f.SubtitlesDG.Rows.Count)
+        Assert.Equal("<New Subtitle>", Subs(0).Line1)
+    End Sub
+
+    <Fact> Public Sub UndoOriginalReloadAndClearAll()
+        OpenSample(f)
+        f.MoveSubSpinEdit.EditValue = 1000
+        f.MoveSubAllRadio.Checked = True
+        Click(f, "MoveSubButton_Click")
+        Assert.Equal(3000L, Subs(0).StartPosition)
+        Click(f, "UndoToolStripMenuItem_Click")
+        Assert.Equal(2000L, Subs(0).StartPosition)
+        Assert.Equal(22, f.SubtitlesDG.Rows.Count)
+
+        Click(f, "ViewOriginalFileToolStripMenuItem_Click")
+        Dim original = Application.OpenForms.OfType(Of OriginalForm)().Single()
+        Assert.StartsWith("1" & vbCrLf & "00:00:02,000 --> 00:00:04,000", original.OriginalTextBox.Text)
+        original.Close()
+
+        Subs.DeleteSub(0)
+        UI.Answer = DialogResult.Yes
+        Click(f, "ReloadOriginalFileToolStripMenuItem_Click")
+        Assert.Equal("Original data reloaded.", UI.Shown.Last().Split("|"c)(1).Trim())
+        Assert.Equal(22, Subs.Count)
+
+        Click(f, "ClearAllToolStripMenuItem_Click")
+        Assert.Equal(0, Form1.m_workingProj.Subtitles.Count)
+        Assert.Equal(0, f.SubtitlesDG.Rows.Count)
+    End Sub
+
+    <Fact> Public Sub NavigatesErrorsAndGapsAndInsertsAndDeletes()
+        OpenSample(f)
+        f.SubtitlesDG.CurrentCell = f.SubtitlesDG.Rows(0).Cells(0)
+        Click(f, "GoToTheNextErrorToolStripMenuItem_Click")
+        Assert.Equal(4, f.SubtitlesDG.CurrentRow.Index)
+        Click(f, "GoToTheNextGapToolStripMenuItem_Click")
+        Assert.Equal(11, f.SubtitlesDG.CurrentRow.Index)
+        Click(f, "GoToThePreviousErrorToolStripMenuItem_Click")
+        Assert.Equal(7, f.SubtitlesDG.CurrentRow.Index)
+        Click(f, "GoToThePreviousGapToolStripMenuItem_Click")
+        Assert.Equal(7, f.SubtitlesDG.CurrentRow.Index)
+
+        f.SubtitlesDG.CurrentCell = f.SubtitlesDG.Rows(1).Cells(0)
+        Click(f, "InsertNewSubtitleAboveToolStripMenuItem_Click")
+        Assert.Equal("<New Subtitle>", Subs(1).Line1)
+        f.SubtitlesDG.CurrentCell = f.SubtitlesDG.Rows(0).Cells(0)
+        Click(f, "InsertNewSubtitleBelowToolStripMenuItem_Click")
+        Assert.Equal("<New Subtitle>", Subs(1).Line1)
+        Assert.Equal(24, f.SubtitlesDG.Rows.Count)
+        UI.Answer = DialogResult.Yes
+        Click(f, "DeleteSubtitleToolStripMenuItem_Click")
+        Assert.Equal("Delete row 1 ?", UI.Shown.Single().Split("|"c)(1).Trim())
+        Assert.Equal(23, Subs.Count)
+        Assert.Equal(1, Subs(0).Index)
+    End Sub
+End Class

@@ -36,7 +36,9 @@ Public Module UI
             Next
             Shown.Add(String.Join(" | ", texts))
             If OnDialog IsNot Nothing Then OnDialog(f)
-            If f.DialogResult = DialogResult.None AndAlso f.Visible Then f.DialogResult = Answer
+            Dim buttons = f.Controls.OfType(Of Button)().Select(Function(b) b.Text).ToList()
+            Dim result As DialogResult = If(Answer = DialogResult.Yes AndAlso buttons.Contains("OK") AndAlso Not buttons.Contains("Yes"), DialogResult.OK, Answer)
+            If f.DialogResult = DialogResult.None AndAlso f.Visible Then f.DialogResult = result
         Next
     End Sub
 
@@ -47,7 +49,7 @@ Public Module UI
                    Dim ok As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save")
                    If name Is Nothing OrElse ok Is Nothing Then Return
                    name.Text = file
-                   ok.PerformClick()
+                   f.BeginInvoke(New Action(AddressOf ok.PerformClick))
                End Sub
     End Function
 

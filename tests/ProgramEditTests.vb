@@ -81,9 +81,7 @@ Public Class ProgramFileTests
 
         Dim other As String = Path.Combine(Path.GetDirectoryName(file), "copy.sub")
         UI.Answer = DialogResult.Yes
-        UI.OnDialog = Sub(d)
-                          If TypeOf d Is RateForm Then CType(d, RateForm).OKButton.PerformClick() Else UI.FileDialogAnswer(other)(d)
-                      End Sub
+        UI.OnDialog = Function(d) If(TypeOf d Is RateForm, UI.Press(CType(d, RateForm).OKButton), UI.FileDialogAnswer(other)(d))
         Click(f, "SaveSubtitleFileToolStripMenuItem_Click")
         Assert.StartsWith("{50}{100}Edited|", IO.File.ReadAllText(other))
         Assert.Equal(other, Subs.FullFileName)

@@ -25,12 +25,12 @@ Public Class ProgramStartTests
         IO.File.WriteAllText(file, "{25}{50}Hello|World" & vbCrLf & "{75}{100}Second" & vbCrLf)
         Dim f As Form1 = StartForm()
         Try
-            UI.OnDialog = Sub(d) ChooseRate(d, 25.0)
+            UI.OnDialog = Function(d) ChooseRate(d, 25.0)
             UI.Run(Sub() Inv(f, "OpenSubtitlesFile", file, ""))
             Assert.Equal(1000L, Form1.m_workingProj.Subtitles(0).StartPosition)
             Assert.Equal(4000L, Form1.m_workingProj.Subtitles(1).EndPosition)
 
-            UI.OnDialog = Sub(d) ChooseRate(d, 20.0)
+            UI.OnDialog = Function(d) ChooseRate(d, 20.0)
             UI.Run(Sub() Inv(f, "SaveSubtitles"))
             Assert.Contains("saved successfully", UI.Shown.Last())
             Assert.StartsWith("{20}{40}Hello|World" & vbCrLf & "{60}{80}Second|", IO.File.ReadAllText(file))
@@ -40,12 +40,12 @@ Public Class ProgramStartTests
         End Try
     End Sub
 
-    Private Sub ChooseRate(ByVal d As Form, ByVal rate As Double)
+    Private Function ChooseRate(ByVal d As Form, ByVal rate As Double) As Boolean
         Dim r = TryCast(d, RateForm)
-        If r Is Nothing Then Return
+        If r Is Nothing Then Return False
         r.RateComboBox.SelectedItem = rate
-        r.OKButton.PerformClick()
-    End Sub
+        Return UI.Press(r.OKButton)
+    End Function
 
     <Fact> Public Sub MovieHashIsSizePlusTheWordsOfBothEnds()
         Dim data(200000) As Byte

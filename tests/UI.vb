@@ -7,8 +7,8 @@ Imports System.Reflection
 Public Module UI
     Public Shown As New List(Of String)
     Public Answer As DialogResult = DialogResult.OK
-    ''' <summary>Called with each modal window before it is closed; may fill it in.</summary>
-    Public OnDialog As Action(Of Form)
+    ''' <summary>Called with each modal window; True when it has closed (or will close) the window itself.</summary>
+    Public OnDialog As Func(Of Form, Boolean)
 
     Public Sub Run(ByVal action As Action)
         Shown.Clear()
@@ -35,7 +35,7 @@ Public Module UI
                 If fi.FieldType Is GetType(String) Then texts.Add(CStr(fi.GetValue(f)))
             Next
             Shown.Add(String.Join(" | ", texts))
-            If OnDialog IsNot Nothing Then OnDialog(f)
+            If OnDialog IsNot Nothing AndAlso OnDialog(f) Then Continue For
             Dim buttons = f.Controls.OfType(Of Button)().Select(Function(b) b.Text).ToList()
             Dim result As DialogResult = If(Answer = DialogResult.Yes AndAlso buttons.Contains("OK") AndAlso Not buttons.Contains("Yes"), DialogResult.OK, Answer)
             If f.DialogResult = DialogResult.None AndAlso f.Visible Then f.DialogResult = result
@@ -43,14 +43,20 @@ Public Module UI
     End Sub
 
     ''' <summary>Answers a file dialog with the path, as a user who types it and presses Open or Save.</summary>
-    Public Function FileDialogAnswer(ByVal file As String) As Action(Of Form)
-        Return Sub(f)
+    Public Function FileDialogAnswer(ByVal file As String) As Func(Of Form, Boolean)
+        Return Function(f)
                    Dim name As ComboBox = f.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
                    Dim ok As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save")
-                   If name Is Nothing OrElse ok Is Nothing Then Return
+                   If name Is Nothing OrElse ok Is Nothing Then Return False
                    name.Text = file
-                   f.BeginInvoke(New Action(AddressOf ok.PerformClick))
-               End Sub
+                   Return Press(ok)
+               End Function
+    End Function
+
+    ''' <summary>Presses the button once the closer has returned, so that what it opens is closed in turn.</summary>
+    Public Function Press(ByVal button As Button) As Boolean
+        button.BeginInvoke(New Action(AddressOf button.PerformClick))
+        Return True
     End Function
 
     Public Function TempDir() As String

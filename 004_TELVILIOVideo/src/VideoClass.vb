@@ -60,7 +60,8 @@ Public Class VideoClass
             m_episode = -1
 
 
-            m_fullfileName = value
+            ' Callers join folder and name with "\"; it becomes the separator of the system.
+            m_fullfileName = value?.Replace("\"c, IO.Path.DirectorySeparatorChar)
             ' A Nothing value is stored as "", so FullFileName never returns Nothing.
             If (m_fullfileName Is Nothing) Then
                 m_fullfileName = ""

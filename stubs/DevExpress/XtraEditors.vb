@@ -562,6 +562,7 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             Properties = New RepositoryItemTrackBar(Me)
+            AddHandler ValueChanged, Sub(sender, e) RaiseEvent EditValueChanged(Me, e)
         End Sub
 
         Public ReadOnly Property Properties As RepositoryItemTrackBar
@@ -586,10 +587,6 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Protected Overrides Sub OnValueChanged(ByVal e As EventArgs)
-            MyBase.OnValueChanged(e)
-            RaiseEvent EditValueChanged(Me, e)
-        End Sub
     End Class
 
     Public Class ZoomTrackBarControl

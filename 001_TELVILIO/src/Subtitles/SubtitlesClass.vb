@@ -181,7 +181,8 @@ Namespace Subtitles
             ' Derived fields are cleared first, so an empty name leaves them blank and keeps the
             ' previous subtitle type. An unsupported extension throws after the name has already
             ' been stored.
-            m_fullfileName = Value.Trim
+            ' Callers join folder and name with "\"; it becomes the separator of the system.
+            m_fullfileName = Value.Trim.Replace("\"c, IO.Path.DirectorySeparatorChar)
             m_fileName = ""
             m_fileNameExtension = ""
             m_path = ""

@@ -20,10 +20,10 @@ Public Module Program
         Return f
     End Function
 
-    ''' <summary>Pumps the message loop until the condition holds (at most 10 s).</summary>
-    Public Sub WaitFor(ByVal condition As Func(Of Boolean))
+    ''' <summary>Pumps the message loop until the condition holds (at most 10 s, or the given milliseconds).</summary>
+    Public Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal limit As Integer = 10000)
         Dim watch = Diagnostics.Stopwatch.StartNew()
-        Do Until condition() OrElse watch.ElapsedMilliseconds > 10000
+        Do Until condition() OrElse watch.ElapsedMilliseconds > limit
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop

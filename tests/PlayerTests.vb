@@ -54,7 +54,7 @@ End Class
 
 <Collection("UI")>
 Public Class InstallerTests
-    Private Const RegPath As String = "SOFTWARE\Easy Subtitle Synchroniser"
+    Private Const RegPath As String = "SOFTWARE\Easy Subtitle Synchroniser\"
 
     <Fact> Public Sub InstallCopiesTheChosenPlayersFiles()
         Dim dir As String = UI.TempDir()

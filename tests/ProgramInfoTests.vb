@@ -30,7 +30,7 @@ Public Class ProgramInfoTests
         Click(f, "ChangeVideoPlayerToolStripMenuItem_Click")
         Assert.Contains("Unable to open Video Player Selector.", UI.Shown.Single())
 
-        Using key As RegistryKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\Easy Subtitle Synchroniser")
+        Using key As RegistryKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\Easy Subtitle Synchroniser\")
             key.SetValue("TARGETDIR", dir & "/")
             key.Flush()
         End Using
@@ -40,7 +40,7 @@ Public Class ProgramInfoTests
             Assert.True(File.Exists(Path.Combine(dir, "started")))
             Assert.False(f.Visible)
         Finally
-            Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Easy Subtitle Synchroniser", False)
+            Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Easy Subtitle Synchroniser\", False)
         End Try
     End Sub
 End Class

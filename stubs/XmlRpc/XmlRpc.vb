@@ -165,17 +165,24 @@ Friend Module XmlRpcSerializer
         Dim struct = TryCast(o, Dictionary(Of String, Object))
         If struct IsNot Nothing Then
             If target Is GetType(String) Then Return Nothing
-            Dim result As Object = Activator.CreateInstance(target)
+            ' Held as ValueType: an Object variable would hand each SetValue a copy of a structure.
+            Dim result As ValueType = Nothing
+            Dim instance As Object = Nothing
+            If target.IsValueType Then result = CType(Activator.CreateInstance(target), ValueType) Else instance = Activator.CreateInstance(target)
             For Each kv In struct
                 Dim f As FieldInfo = target.GetField(kv.Key, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
                 Dim p As PropertyInfo = target.GetProperty(kv.Key, BindingFlags.Public Or BindingFlags.Instance)
-                If f IsNot Nothing Then
+                If f IsNot Nothing AndAlso result IsNot Nothing Then
                     f.SetValue(result, Fit(kv.Value, f.FieldType))
-                ElseIf p IsNot Nothing AndAlso p.CanWrite Then
+                ElseIf f IsNot Nothing Then
+                    f.SetValue(instance, Fit(kv.Value, f.FieldType))
+                ElseIf p IsNot Nothing AndAlso p.CanWrite AndAlso result IsNot Nothing Then
                     p.SetValue(result, Fit(kv.Value, p.PropertyType))
+                ElseIf p IsNot Nothing AndAlso p.CanWrite Then
+                    p.SetValue(instance, Fit(kv.Value, p.PropertyType))
                 End If
             Next
-            Return result
+            Return If(result, instance)
         End If
         Try
             If o Is Nothing Then Return If(target.IsValueType, Activator.CreateInstance(target), Nothing)

@@ -229,6 +229,9 @@ Partial Public Class Form1
         stopTimer()
         ' System.Timers.Timer intervals are in milliseconds, so this fires every 10 ms.
         m_timer.Interval = 10
+        ' Ticks are queued to the form's thread; blocked in Invoke they would use up the pool threads
+        ' that a web request of the Download tab needs while a video plays.
+        m_timer.SynchronizingObject = Me
         ' Initialise Settings
         TELVILIO.Settings.SettingsClass.ReadFromXML()
         Try

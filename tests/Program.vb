@@ -72,3 +72,20 @@ Public Module Sample
         Return file
     End Function
 End Module
+
+''' <summary>A started Form1, closed after each test.</summary>
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    Protected ReadOnly f As Form1 = StartForm()
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub() f.Close())
+    End Sub
+
+    Protected ReadOnly Property Subs As TELVILIO.Subtitles.SubtitlesClass
+        Get
+            Return Form1.m_workingProj.Subtitles
+        End Get
+    End Property
+End Class

@@ -4,20 +4,9 @@ Imports TELVILIO.Settings
 
 <Collection("UI")>
 Public Class ProgramDialogTests
-    Implements IDisposable
+    Inherits FormTest
 
-    Private ReadOnly f As Form1 = StartForm()
     Private ReadOnly file As String = OpenSample(f)
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        UI.Run(Sub() f.Close())
-    End Sub
-
-    Private ReadOnly Property Subs As SubtitlesClass
-        Get
-            Return Form1.m_workingProj.Subtitles
-        End Get
-    End Property
 
     <Fact> Public Sub MergeAndSplitThroughTheirDialogs()
         Dim other As String = Path.Combine(Path.GetDirectoryName(file), "other.srt")

@@ -3,19 +3,7 @@ Imports TELVILIO.Subtitles
 
 <Collection("UI")>
 Public Class ProgramEditTests
-    Implements IDisposable
-
-    Private ReadOnly f As Form1 = StartForm()
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        UI.Run(Sub() f.Close())
-    End Sub
-
-    Private ReadOnly Property Subs As SubtitlesClass
-        Get
-            Return Form1.m_workingProj.Subtitles
-        End Get
-    End Property
+    Inherits FormTest
 
     <Fact> Public Sub OpensFromMenuAndDropAndShowsTheGrid()
         Dim file As String = Path.Combine(UI.TempDir(), "a.srt")
@@ -57,19 +45,7 @@ End Class
 
 <Collection("UI")>
 Public Class ProgramFileTests
-    Implements IDisposable
-
-    Private ReadOnly f As Form1 = StartForm()
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        UI.Run(Sub() f.Close())
-    End Sub
-
-    Private ReadOnly Property Subs As SubtitlesClass
-        Get
-            Return Form1.m_workingProj.Subtitles
-        End Get
-    End Property
+    Inherits FormTest
 
     <Fact> Public Sub SavesSavesAsSubAndStartsNew()
         Dim file As String = OpenSample(f)

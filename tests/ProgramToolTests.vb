@@ -3,23 +3,11 @@ Imports TELVILIO.Subtitles
 
 <Collection("UI")>
 Public Class ProgramToolTests
-    Implements IDisposable
-
-    Private ReadOnly f As Form1 = StartForm()
+    Inherits FormTest
 
     Public Sub New()
         OpenSample(f)
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        UI.Run(Sub() f.Close())
-    End Sub
-
-    Private ReadOnly Property Subs As SubtitlesClass
-        Get
-            Return Form1.m_workingProj.Subtitles
-        End Get
-    End Property
 
     Private Sub SelectRow(ByVal row As Integer)
         f.SubtitlesDG.CurrentCell = f.SubtitlesDG.Rows(row).Cells(0)

@@ -4,9 +4,8 @@ Imports TELVILIO.Video
 
 <Collection("UI")>
 Public Class ProgramVideoTests
-    Implements IDisposable
+    Inherits FormTest
 
-    Private ReadOnly f As Form1 = StartForm()
     Private ReadOnly dir As String = UI.TempDir()
     Private ReadOnly video As String = WriteAvi(Path.Combine(dir, "Show.Name.S01E05.avi"), 2500, 40000)
 
@@ -17,16 +16,6 @@ Public Class ProgramVideoTests
         UI.OnDialog = UI.FileDialogAnswer(video)
         Click(f, "OpenVideoFileMenu_Click")
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        UI.Run(Sub() f.Close())
-    End Sub
-
-    Private ReadOnly Property Subs As SubtitlesClass
-        Get
-            Return Form1.m_workingProj.Subtitles
-        End Get
-    End Property
 
     Private ReadOnly Property State As VideoState
         Get

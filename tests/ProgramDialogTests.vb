@@ -23,14 +23,14 @@ Public Class ProgramDialogTests
         Assert.Equal(24, f.SubtitlesDG.Rows.Count)
         Assert.Equal({300000L, 302000L}, {Subs(22).StartPosition, Subs(23).StartPosition})
 
-        Form1.Split_FirstFilename = ""
         f.SubtitlesDG.CurrentCell = f.SubtitlesDG.Rows(22).Cells(0)
-        UI.OnDialog = Function(d)
-                          Dim s = TryCast(d, SplitForm)
-                          If s Is Nothing Then Return False
-                          s.FirstSubSecondfileTimeEdit.Text = "00:00:01:000"
-                          Return UI.Press(s.ApplySettingsButton)
-                      End Function
+        Dim split As Func(Of Form, Boolean) = Function(d)
+                                                  Dim s = TryCast(d, SplitForm)
+                                                  If s Is Nothing Then Return False
+                                                  s.FirstSubSecondfileTimeEdit.Text = "00:00:01:000"
+                                                  Return UI.Press(s.ApplySettingsButton)
+                                              End Function
+        UI.OnDialog = split
         Click(f, "SplitSubtitlesToolStripMenuItem_Click")
         Assert.Contains("Split procedure has finished.", UI.Shown.Last())
         Dim second As New SubtitlesClass()
@@ -39,6 +39,11 @@ Public Class ProgramDialogTests
         Assert.Equal({"Merged one", "Merged two"}, second.SubtitlesList.Cast(Of SubtitleClass).Select(Function(x) x.Line1).ToArray())
         Assert.Equal(1000L, second(0).StartPosition)
         Assert.Contains("22" & vbCrLf, IO.File.ReadAllText(Path.Combine(Path.GetDirectoryName(file), "Show.Name.S01E05_1.srt")))
+
+        UI.Run(Sub() Inv(f, "OpenSubtitlesFile", other, ""))
+        UI.OnDialog = split
+        Click(f, "SplitSubtitlesToolStripMenuItem_Click")
+        Assert.True(IO.File.Exists(Path.Combine(Path.GetDirectoryName(file), "other_2.srt")))
     End Sub
 
     <Fact> Public Sub SettingsAreAppliedSavedAndReset()

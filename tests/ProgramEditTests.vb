@@ -17,11 +17,18 @@ Public Class ProgramEditTests
         Assert.Contains("overlaps", f.SubtitlesDG.Rows(4).ErrorText)
         Assert.Equal("", f.SubtitlesDG.Rows(0).ErrorText)
 
+        IO.File.Copy(file, Path.ChangeExtension(file, ".txt"))
+        UI.OnDialog = UI.FileDialogAnswer(Path.ChangeExtension(file, ".txt"))
+        Click(f, "OpenSubtitleFileMenu_Click")
+        Assert.Contains("Invalid file type", UI.Shown.Last())
+
+        f.SubtitlesDG.CurrentCell = f.SubtitlesDG.Rows(4).Cells(0)
         Dim dropped As String = Path.Combine(UI.TempDir(), "b.sub")
         IO.File.WriteAllText(dropped, "{25}{50}Dropped" & vbCrLf)
         Dim data As New DataObject(DataFormats.FileDrop, New String() {dropped})
         UI.Run(Sub() Inv(f, "Form1_DragDrop", f, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)))
         Assert.Equal(1, f.SubtitlesDG.Rows.Count)
+        Assert.Equal(5, f.SubtitlesDG.Columns.Count)
         Assert.Equal("Dropped", Subs(0).Line1)
     End Sub
 
@@ -62,7 +69,9 @@ Public Class ProgramFileTests
         Assert.StartsWith("{50}{100}Edited|", IO.File.ReadAllText(other))
         Assert.Equal(other, Subs.FullFileName)
 
+        f.SubtitlesDG.CurrentCell = f.SubtitlesDG.Rows(4).Cells(0)
         Click(f, "NewSubtitlesFileToolStripMenuItem_Click")
+        Assert.Empty(UI.Shown)
         Assert.Equal(1, f.SubtitlesDG.Rows.Count)
         Assert.Equal("<New Subtitle>", Subs(0).Line1)
     End Sub
@@ -87,6 +96,7 @@ Public Class ProgramFileTests
         Click(f, "ReloadOriginalFileToolStripMenuItem_Click")
         Assert.Equal("Original data reloaded.", UI.Shown.Last().Split("|"c)(1).Trim())
         Assert.Equal(22, Subs.Count)
+        Assert.Contains("overlaps", f.SubtitlesDG.Rows(4).ErrorText)
 
         Click(f, "ClearAllToolStripMenuItem_Click")
         Assert.Equal(0, Form1.m_workingProj.Subtitles.Count)
@@ -117,5 +127,10 @@ Public Class ProgramFileTests
         Assert.Equal("Delete row 1 ?", UI.Shown.Single().Split("|"c)(1).Trim())
         Assert.Equal(23, Subs.Count)
         Assert.Equal(1, Subs(0).Index)
+        f.SubtitlesDG.CurrentCell = f.SubtitlesDG.Rows(22).Cells(3)
+        f.SubtitlesDG.BeginEdit(True)
+        Click(f, "DeleteSubtitleToolStripMenuItem_Click")
+        Assert.Equal("Delete row 23 ?", UI.Shown.Single().Split("|"c)(1).Trim())
+        Assert.Equal(22, f.SubtitlesDG.Rows.Count)
     End Sub
 End Class

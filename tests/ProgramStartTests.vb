@@ -21,7 +21,7 @@ Public Class ProgramStartTests
 
     <Fact> Public Sub RateFormChoiceReadsAndWritesSub()
         Dim dir As String = UI.TempDir()
-        Dim file As String = Path.Combine(dir, "film.sub")
+        Dim file As String = Path.Combine(dir, "film.SUB")
         IO.File.WriteAllText(file, "{25}{50}Hello|World" & vbCrLf & "{75}{100}Second" & vbCrLf)
         Dim f As Form1 = StartForm()
         Try

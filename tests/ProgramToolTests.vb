@@ -41,6 +41,7 @@ Public Class ProgramToolTests
         f.MoveSubSpinEdit.EditValue = -500
         Click(f, "MoveSubButton_Click")
         Assert.Equal({27000L, 59000L}, {Subs(10).StartPosition, Subs(11).StartPosition})
+        Assert.Equal(Subs(21).StartPosition2, f.Adjust2TimeEdit.EditValue)
 
         f.TabControl1.SelectedTabPage = f.TabPageChangeStart
         Assert.Equal(New DateTime().AddMilliseconds(59000), f.ChangeStartTimeEdit.EditValue)
@@ -117,6 +118,10 @@ Public Class ProgramToolTests
         Click(f, "MManualSynchApplyButton_Click")
         Assert.Equal(25000L, Subs(9).StartPosition)
         Assert.Equal(2000L, Subs(0).StartPosition)
+        f.ManualSynchIndex.Value = 1
+        Click(f, "ManualSynchAdd_Click")
+        Assert.Empty(UI.Shown)
+        Assert.Equal(2, f.ManualSynchLV.Items.Count)
         Click(f, "ManualSynchRemoveAll_Click")
         Assert.Equal(0, f.ManualSynchLV.Items.Count)
     End Sub

@@ -38,7 +38,7 @@ Public Class SubtitlesReadWriteTests
         Dim s = Load(1000, 2400, "Hello|World", 3000, 4000, "Second")
         SubtitlesClass.SubsRate = 40
         Try
-            For Each name As String In {"out.srt", "out.sub"}
+            For Each name As String In {"out.SRT", "out.sub"}
                 Dim file As String = Path.Combine(s.Path, name)
                 UI.Run(Sub() s.CreateSubtitlesFile(file))
                 Assert.Contains("saved successfully", UI.Shown.Single())
@@ -50,7 +50,7 @@ Public Class SubtitlesReadWriteTests
                 Assert.Equal({"Hello", "Second"}, back.SubtitlesList.Cast(Of SubtitleClass).Select(Function(x) x.Line1).ToArray())
                 Assert.Equal("World", back(0).Line2)
             Next
-            Assert.StartsWith("1" & vbCrLf & "00:00:01,000 --> 00:00:02,400" & vbCrLf, File.ReadAllText(Path.Combine(s.Path, "out.srt")))
+            Assert.StartsWith("1" & vbCrLf & "00:00:01,000 --> 00:00:02,400" & vbCrLf, File.ReadAllText(Path.Combine(s.Path, "out.SRT")))
         Finally
             SubtitlesClass.SubsRate = 25
         End Try
@@ -182,6 +182,8 @@ Public Class SubtitlesTimingTests
         s = Load(10000, 11000, "a", 40000, 41000, "b", 70000, 71000, "c")
         s.ManualSynch(New ArrayList From {New SubtitleClass(2, 40300, 41300, "", "")})
         Assert.Equal({10000L, 40300L, 70300L}, Starts(s))
+        s.ManualSynch(New ArrayList From {New SubtitleClass(1, 10600, 11600, "", "")})
+        Assert.Equal({10600L, 40599L, 70300L}, Starts(s))
     End Sub
 End Class
 

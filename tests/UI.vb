@@ -12,6 +12,8 @@ Public Module UI
 
     Public Sub Run(ByVal action As Action)
         Shown.Clear()
+        ' A file dialog's form is shown again on its next use, still holding its last DialogResult.
+        Handled.Clear()
         Dim closer As New Timer With {.Interval = 50}
         AddHandler closer.Tick, Sub() CloseDialogs()
         closer.Start()
@@ -29,7 +31,7 @@ Public Module UI
 
     Private Sub CloseDialogs()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse f.DialogResult <> DialogResult.None OrElse Not Handled.Add(f) Then Continue For
+            If Not f.Modal OrElse Not Handled.Add(f) Then Continue For
             Dim texts As New List(Of String) From {f.Text}
             For Each fi As FieldInfo In f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
                 If fi.FieldType Is GetType(String) Then texts.Add(CStr(fi.GetValue(f)))

@@ -147,13 +147,17 @@ Partial Public Class Form1
         OpenSubtitlesFileDialog.Title = "Open Subtitles"
         StopVideoAndWait(100)
         If OpenSubtitlesFileDialog.ShowDialog = DialogResult.OK Then
-            OpenSubtitlesFile(OpenSubtitlesFileDialog.FileName)
+            Try
+                OpenSubtitlesFile(OpenSubtitlesFileDialog.FileName)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Error loading Sutitles file", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
         End If
     End Sub
     Private Sub OpenSubtitlesFile(ByVal filename As String, Optional ByVal contents As String = "")
         If filename = "" Then Exit Sub
         ' .sub files show the modal rate dialog, which closes before the file is read.
-        If filename.EndsWith(".sub") Then
+        If filename.ToUpper.EndsWith(".SUB") Then
             Dim rateForm As New RateForm
             rateForm.ShowDialog()
             rateForm.Dispose()
@@ -192,6 +196,7 @@ Partial Public Class Form1
         CloneSubtitles()   ' need to clone subs after loading the file, in order to be able to revert
         '' Initialise the Split option parameters
         Split_FirstSubSecondFile = 0
+        Split_FirstFilename = ""
         ' The split start time is reset to one second past the DateTime default.
         Split_TimeOfTheFirstSubSecondTime = New DateTime
         Split_TimeOfTheFirstSubSecondTime = Split_TimeOfTheFirstSubSecondTime.AddMilliseconds(1000)

@@ -91,9 +91,7 @@ Partial Public Class Form1
             ' With no target file there is nothing to write, and this counts as success for
             ' callers such as the rename flow.
             If m_workingProj.Subtitles.FullFileName Is Nothing Then Return True
-            ' EndsWith is case-sensitive here, so a ".SUB" name does not bring up the rating
-            ' dialog.
-            If m_workingProj.Subtitles.FullFileName.EndsWith(".sub") Then
+            If m_workingProj.Subtitles.FullFileName.ToUpper.EndsWith(".SUB") Then
                 Dim ratingform As New RateForm()
                 ratingform.ShowDialog()
                 ratingform.Dispose()
@@ -259,8 +257,9 @@ Partial Public Class Form1
         End If
         Split_LastSubSecondFile = m_workingProj.Subtitles.Count
 
-        ' The names are shared and kept between calls, so a second split reuses whatever names the
-        ' previous dialog left. For "C:\x\movie.srt" the defaults are "C:\x\movie_1.srt" and
+        ' The names are shared and kept between calls, so a second split of the same file reuses
+        ' whatever names the previous dialog left; a newly loaded file clears them. For
+        ' "C:\x\movie.srt" the defaults are "C:\x\movie_1.srt" and
         ' "C:\x\movie_2.srt".
         If Split_FirstFilename = "" Then
             Split_FirstFilename = subs.Path + "\" + subs.FileNameWithoutExtension + "_1." + subs.FileNameExtension
@@ -337,6 +336,7 @@ Partial Public Class Form1
         m_workingProj.Subtitles.LoadDataFromFile(m_workingProj.Subtitles.OriginalFileData)
 
         InitialiseFormAfterSubstitlesLoad()
+        RefreshData()
 
         MessageBox.Show("Original data reloaded.", _
             "Reload Original Data", _

@@ -112,11 +112,15 @@ Partial Public Class Form1
 #Region "DataGridView"
 
     Private Sub formatGrid()
+        ' A cell left in edit mode would be painted against the cleared columns.
+        SubtitlesDG.CancelEdit()
         SubtitlesDG.Columns.Clear()
         SubtitlesDG.DataSource = Nothing
         ' The grid generates no columns of its own: only the hand-built columns below bind to the
         ' list.
         SubtitlesDG.AutoGenerateColumns = False
+        ' The list may have shrunk below the row its cached CurrencyManager still stands on.
+        CType(BindingContext(m_workingProj.Subtitles.SubtitlesList), CurrencyManager).Refresh()
         SubtitlesDG.DataSource = m_workingProj.Subtitles.SubtitlesList
         SubtitlesDG.Columns.Clear()
 
@@ -344,9 +348,9 @@ Partial Public Class Form1
             Else
                 m_workingProj.Subtitles.MoveSubsUpOrDown(CType(Me.MoveSubSpinEdit.EditValue, Integer), SubtitlesDG.CurrentRow.Index)
             End If
-            ' After a shift, the second adjust time is refreshed from the last selected subtitle's
-            ' end.
-            Adjust2TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.EndSelectedIndex).EndPosition2
+            ' After a shift, the second adjust time is refreshed from the last spoken subtitle's
+            ' start.
+            Adjust2TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Adjust2SpinEdit.Value - 1).StartPosition2
             If TELVILIOVideo.VideoState = TELVILIO.Video.VideoState.Paused Then GoToASubtitle(SubtitlesDG.CurrentRow.Index, True, 0)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -370,7 +374,7 @@ Partial Public Class Form1
                 m_workingProj.Subtitles.RepairOverlaps()
                 RefreshData()
             End If
-            m_workingProj.Subtitles.ManualSynch(manualSynchArr)
+            m_workingProj.Subtitles.ManualSynch(New ArrayList(manualSynchArr))
         Catch ex As Exception
             Undo()
             MessageBox.Show(ex.Message, "Manual Synchromisation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

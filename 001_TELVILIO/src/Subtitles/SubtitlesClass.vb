@@ -429,9 +429,9 @@ Namespace Subtitles
     Public Sub CreateSubtitlesFile(ByVal filename As String)
         Dim CurrentDo As SubtitleClass
         Dim str1 As New System.Text.StringBuilder
-        ' Only a lower-case ".srt" ending gives SRT output. Every other name, ".SRT" included, is
-        ' written in the brace format.
-        If filename.EndsWith(".srt") Then
+        ' An ".srt" ending, in any case, gives SRT output. Every other name is written in the brace
+        ' format.
+        If filename.ToUpper.EndsWith(".SRT") Then
             For index As Integer = 0 To m_subtitles.Count - 1
                 CurrentDo = Subtitle(index)
                 str1.Append(CurrentDo.Index)
@@ -1119,7 +1119,7 @@ Namespace Subtitles
         End If
 
         s1 = CType(subs(subs.Count - 1), SubtitleClass)
-        If s1.Index <> 1 Then
+        If s1.Index <> SubtitlesList.Count Then
             subs.Add(SubtitlesList(SubtitlesList.Count - 1))
             subs.Sort(New SortingComparer())
         End If

@@ -75,6 +75,23 @@ Public Class DownloadTests
         Assert.Equal({"Hello", "World"}, {Form1.m_workingProj.Subtitles(0).Line1, Form1.m_workingProj.Subtitles(1).Line1})
         Assert.Equal(2, f.SubtitlesDG.Rows.Count)
 
+        ' A video over 2 GiB, sparse, beside a subtitle of its own in the catalogue.
+        Dim big As String = Path.Combine(Folder, "..", "..", "..", "catalogue", "Big.Film.mkv")
+        Try
+            Using fs As FileStream = File.Create(big)
+                fs.SetLength(3L << 30)
+            End Using
+            File.WriteAllText(Path.ChangeExtension(big, ".eng.srt"), SrtText(vbCrLf, 1000, 2000, "Big"))
+            UI.OnDialog = UI.FileDialogAnswer(big)
+            Click(f, "OpenVideoFileMenu_Click")
+            SettingsClass.SearchSubsByName = False
+            Click(f, "SearchSubButton_Click")
+            Assert.Equal("Big.Film.eng.srt", CStr(f.DownloadDG.Rows.Cast(Of DataGridViewRow).Single().Cells(1).Value))
+        Finally
+            File.Delete(big)
+            File.Delete(Path.ChangeExtension(big, ".eng.srt"))
+        End Try
+
         Dim token As String = CType(f.GetType().GetField("m_openSubs", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), OpenSubsClass).Token
         UI.Run(Sub() f.Close())
         Dim probe = XmlRpcProxyGen.Create(Of IServiceProbe)()

@@ -42,6 +42,16 @@ Public Class ProgramVideoTests
         Click(f, "StopToolStripMenuItem_Click")
         Assert.Equal(VideoState.Stop, State)
         Assert.Equal(0.0, f.VideoPlayer.Position())
+
+        ' A video whose duration the player cannot tell plays without blocking the form.
+        UI.OnDialog = UI.FileDialogAnswer(Path.Combine(dir, "Unknown.mp4"))
+        IO.File.WriteAllBytes(Path.Combine(dir, "Unknown.mp4"), {})
+        Click(f, "OpenVideoFileMenu_Click")
+        Assert.Equal(VideoState.Playing, State)
+        Inv(f, "stopTimer")
+        Dim watch = Diagnostics.Stopwatch.StartNew()
+        Inv(f, "m_timer_Elapsed", f, Nothing)
+        Assert.InRange(watch.ElapsedMilliseconds, 0, 500)
     End Sub
 
     <Fact> Public Sub MovesBySecondsWheelSubtitlesAndTrackBarWhilePaused()

@@ -34,10 +34,12 @@ Partial Public Class Form1
                 Exit Sub
             End If
             ' A zero duration means it is not known yet. The position is reset and the duration is
-            ' fetched again on each tick until it is set.
+            ' read from the player once on each tick, so the form is not held, until it is set; the
+            ' track bar and Info then take it.
             If TELVILIOVideo.Duration = 0 Then
                 TELVILIOVideo.CurrentPosition = 0
-                getVideoDuration()
+                TELVILIOVideo.Duration = VideoPlayer.getDuration
+                If TELVILIOVideo.Duration > 0 Then SetDuration()
             Else
                 If TELVILIOVideo.VideoState = TELVILIO.Video.VideoState.None Then
                     Exit Sub

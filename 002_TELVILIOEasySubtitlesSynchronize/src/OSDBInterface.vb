@@ -47,9 +47,9 @@ Public Structure SearchSubStruct
     Public sublanguageid As String
     Public moviehash As String
     ''' <summary>
-    ''' Integer maps to XML-RPC i4, so sizes above 2,147,483,647 bytes do not fit.
+    ''' XML-RPC has no 64-bit integer: Double maps to double, which holds sizes over 2 GiB exactly.
     ''' </summary>
-    Public moviebytesize As Integer
+    Public moviebytesize As Double
     Public imdbid As String
     Public query As String
 End Structure

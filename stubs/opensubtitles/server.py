@@ -39,7 +39,12 @@ def words(text):
 
 class Catalogue:
     def __init__(self, folder, base_url):
-        self.folder, self.base_url, self.subtitles = folder, base_url, {}
+        self.folder, self.base_url = folder, base_url
+        self.scan()
+
+    def scan(self):
+        """Reads the folder anew, so that files added while the service runs are found."""
+        folder, self.subtitles = self.folder, {}
         names = sorted(os.listdir(folder))
         videos = [n for n in names if os.path.splitext(n)[1].lower() in VIDEO_EXTENSIONS]
         hashes = {v: (movie_hash(os.path.join(folder, v)), os.path.getsize(os.path.join(folder, v))) for v in videos}
@@ -131,6 +136,7 @@ class Service:
     def SearchSubtitles(self, token, criteria):
         if token not in self.tokens:
             return {"status": "401 Unauthorized", "data": False, "seconds": 0.0}
+        self.catalogue.scan()
         hits = [hit for c in criteria for hit in self.catalogue.search(c)]
         return {"status": "200 OK", "data": hits or False, "seconds": 0.0}
 

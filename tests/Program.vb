@@ -39,6 +39,25 @@ Public Module Program
         End Try
     End Function
 
+    ''' <summary>
+    ''' Puts a fake xdg-open first on PATH; each call adds a line "argument count:arguments" to the
+    ''' returned file.
+    ''' </summary>
+    Public Function FakeOpener() As String
+        Dim dir As String = UI.TempDir()
+        Dim opener As String = Path.Combine(dir, "xdg-open")
+        File.WriteAllText(opener, "#!/bin/sh" & vbLf & "echo ""$#:$*"" >> '" & dir & "/opened'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & opener & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return Path.Combine(dir, "opened")
+    End Function
+
+    ''' <summary>The lines the fake opener wrote, once there are at least count of them.</summary>
+    Public Function Opened(ByVal record As String, ByVal count As Integer) As String()
+        WaitFor(Function() File.Exists(record) AndAlso File.ReadAllLines(record).Length >= count)
+        Return If(File.Exists(record), File.ReadAllLines(record), New String() {})
+    End Function
+
     ''' <summary>Calls a handler with (sender, EventArgs.Empty), inside UI.Run so its message boxes are closed.</summary>
     Public Sub Click(ByVal f As Form, ByVal handler As String)
         UI.Run(Sub() Inv(f, handler, f, EventArgs.Empty))

@@ -373,7 +373,7 @@ Partial Public Class Form1
                 frm.ShowDialog()
                 frm.Dispose()
                 frm = Nothing
-                System.Diagnostics.Process.Start("http://supportpage.example/")
+                ShellOpen("http://supportpage.example/")
             End If
         Catch ex As Exception
 

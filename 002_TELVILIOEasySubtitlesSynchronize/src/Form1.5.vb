@@ -435,14 +435,25 @@ Partial Public Class Form1
 #End Region
 
 #Region "Information"
+    ''' <summary>
+    ''' Opens a web address or a document as the desktop does. On Unix, where Mono's shell start
+    ''' never reaches the desktop's opener, xdg-open is started with the target as its one argument;
+    ''' elsewhere the shell opens it. False when no process was started; failures throw.
+    ''' </summary>
+    Friend Shared Function ShellOpen(ByVal target As String) As Boolean
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Dim opener As New ProcessStartInfo("xdg-open", Chr(34) + target + Chr(34))
+            opener.UseShellExecute = False
+            Return Process.Start(opener) IsNot Nothing
+        End If
+        Return Process.Start(target) IsNot Nothing
+    End Function
+
     Private Sub HelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem.Click
         Try
-            Dim helpProcess As New Process()
             ' The relative file name is resolved against the current working directory and opened
-            ' by the shell's handler for PDF files.
-            helpProcess.StartInfo.FileName = "TELVILIO Help.pdf"
-            helpProcess.StartInfo.Arguments = Chr(34) + "TELVILIO Help.pdf" + Chr(34)
-            If Not helpProcess.Start Then
+            ' by the desktop's handler for PDF files.
+            If Not ShellOpen("TELVILIO Help.pdf") Then
                 MessageBox.Show("Unable to Load Help PDF File.", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
         Catch ex As Exception
@@ -457,21 +468,21 @@ Partial Public Class Form1
     End Sub
     Private Sub VisitTheWebSiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VisitTheWebSiteToolStripMenuItem.Click
         Try
-            Process.Start("http://www.product-site.example/")
+            ShellOpen("http://www.product-site.example/")
         Catch ex As Exception
             MessageBox.Show("Please visit the http://www.product-site.example/ manually", "Error while opening the default web browser", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub LikeUsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LikeUsToolStripMenuItem.Click
         Try
-            Process.Start("http://social.product-site.example/page")
+            ShellOpen("http://social.product-site.example/page")
         Catch ex As Exception
             MessageBox.Show("Please join us to Facebook manually", "Error while opening the default web browser", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub VersionsHistoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VersionsHistoryToolStripMenuItem.Click
         Try
-            Process.Start("http://www.product-site.example/history.html")
+            ShellOpen("http://www.product-site.example/history.html")
         Catch ex As Exception
             MessageBox.Show("Please visit the http://www.product-site.example/ manually", "Error while opening the default web browser", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -557,7 +568,7 @@ Partial Public Class Form1
                 If MessageBox.Show("A Newer Version  " & version & "  for TELVILIO is available." & Environment.NewLine & _
                      "  Download now from TELVILIO's web site?", "New Version", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                     'Open the web site
-                    Process.Start("http://www.product-site.example/history.html")
+                    ShellOpen("http://www.product-site.example/history.html")
                 End If
             End If
             If silentVersion = False And currVersion = version Then

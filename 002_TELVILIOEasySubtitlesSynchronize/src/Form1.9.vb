@@ -99,8 +99,8 @@ Partial Public Class Form1
 
    Private Sub Label26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label26.Click, Label25.Click
       Try
-         Process.Start("http://www.opensubtitles.org/")
-         Process.Start("http://www.program-home.example/2009/10/blog-post.html")
+         ShellOpen("http://www.opensubtitles.org/")
+         ShellOpen("http://www.program-home.example/2009/10/blog-post.html")
       Catch ex As Exception
          MessageBox.Show(ex.Message, "Error while opening the default web browser", _
             MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -217,7 +217,7 @@ Partial Public Class Form1
             OrElse (link.Scheme <> Uri.UriSchemeHttp AndAlso link.Scheme <> Uri.UriSchemeHttps) Then
             Throw New ArgumentException("The subtitles page address is not a web address.")
          End If
-         Process.Start(link.AbsoluteUri)
+         ShellOpen(link.AbsoluteUri)
          Me.DownloadDG.CurrentRow.Cells(1).Style.ForeColor = Color.Blue
 
       Catch ex As Exception

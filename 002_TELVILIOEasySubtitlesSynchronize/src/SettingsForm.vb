@@ -395,7 +395,7 @@ Public Class SettingsForm
         Try
             ' Starting a URL opens it in the default browser. Any failure is reported to the user
             ' instead of being thrown.
-            Process.Start("http://www.opensubtitles.org/")
+            Form1.ShellOpen("http://www.opensubtitles.org/")
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error while opening the default web browser", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -33,9 +33,9 @@ Partial Public Class Form1
                 stopTimer()
                 Exit Sub
             End If
-            ' A zero duration means it is not known yet. The position is reset and the duration is
-            ' read from the player once on each tick, so the form is not held, until it is set; the
-            ' track bar and Info then take it.
+            ' A zero duration means it is not known yet. The position is reset and the player is
+            ' asked once a tick, without waiting, until it tells the duration; the track bar and Info
+            ' then take it.
             If TELVILIOVideo.Duration = 0 Then
                 TELVILIOVideo.CurrentPosition = 0
                 TELVILIOVideo.Duration = VideoPlayer.getDuration

@@ -6,6 +6,7 @@ Public Class SubtitlesReadWriteTests
     <Theory>
     <InlineData(vbCrLf)>
     <InlineData(vbLf)>
+    <InlineData(vbCr)>
     Public Sub ReadsSrtWithEitherLineEnd(ByVal nl As String)
         Dim s As New SubtitlesClass()
         s.FullFileName = "/tmp/a.srt"
@@ -63,6 +64,9 @@ Public Class SubtitlesReadWriteTests
         Assert.Equal(0L, s(0).StartPosition)
         Assert.True(s(0).isInvalidSubtitle())
         Assert.ThrowsAny(Of ApplicationException)(Sub() SubtitleClass.ConvertTimeToMS("00:01,000"))
+        s.AddSRT({"2", "00:00:03,000 --> 00:00:04,000"}, 2)
+        Assert.Equal(Errors.Invalid, s(1).ErrorCode)
+        Assert.True(s(1).HasSmallDuration())
 
         Dim empty As String = Path.Combine(UI.TempDir(), "empty.srt")
         File.WriteAllText(empty, "")

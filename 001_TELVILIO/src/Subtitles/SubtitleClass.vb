@@ -254,12 +254,17 @@ Public Class SubtitleClass
         m_error = SubtitlesClass.ErrorDescription(m_ErrorCode)
         Select Case Lines.Length
             Case 0, 1, 2
+                ' No text line: an invalid block with empty text, which the later checks can read.
+                m_line1 = ""
+                m_line2 = ""
+                m_ErrorCode = Errors.InvalidSubtitle
             Case 3
                 'normaly old subtitles
                 Try
                     getStartEndTime(Lines(1), m_start, m_end)
                 Catch ex As Exception
                     m_error = ex.Message
+                    m_ErrorCode = Errors.InvalidSubtitle
                 End Try
                 ' Line feeds are stripped and the text is trimmed before the emptiness check.
                 m_line1 = Lines(2).Replace(vbLf, "").Trim()
@@ -273,6 +278,7 @@ Public Class SubtitleClass
                     getStartEndTime(Lines(1), m_start, m_end)
                 Catch ex As Exception
                     m_error = ex.Message
+                    m_ErrorCode = Errors.InvalidSubtitle
                 End Try
                 m_line1 = Lines(2).Replace(vbLf, "").Trim()
                 m_line2 = Lines(3).Replace(vbLf, "").Trim()
@@ -284,6 +290,7 @@ Public Class SubtitleClass
                     getStartEndTime(Lines(1), m_start, m_end)
                 Catch ex As Exception
                     m_error = ex.Message
+                    m_ErrorCode = Errors.InvalidSubtitle
                 End Try
                 m_line1 = Lines(2).Replace(vbLf, "").Trim()
                 m_line2 = Lines(3).Replace(vbLf, "").Trim() + " " + Lines(4).Replace(vbLf, "").Trim()
@@ -292,7 +299,8 @@ Public Class SubtitleClass
                 End If
         End Select
         ' m_error always ends as the description of m_ErrorCode, replacing any message caught
-        ' while reading the times.
+        ' while reading the times; such a failure leaves the code InvalidSubtitle, unless the text
+        ' is empty.
         m_error = SubtitlesClass.ErrorDescription(m_ErrorCode)
     End Sub
     Public Sub New(ByVal index As Integer, ByVal StartTime As Long, ByVal EndTime As Long, ByVal Line1 As String, ByVal Line2 As String)

@@ -370,10 +370,9 @@ Namespace Subtitles
     Public Sub LoadDataFromFile(ByVal data As String)
         Dim index As Integer
         Dim allLines_contents As String = data
-        ' Converting Environment.NewLine to Char keeps only its first character, the carriage
-        ' return. On CRLF text every piece after the first still begins with a line feed, and the
-        ' Trim calls below strip it.
-        Dim allLines() As String = allLines_contents.Split(New [Char]() {Environment.NewLine})
+        ' CRLF, a bare line feed and a bare carriage return each end a line, whatever the system's
+        ' own line end is.
+        Dim allLines() As String = allLines_contents.Split(New String() {vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
         Dim subLines As String
         m_subtitles.Clear()
 
@@ -487,8 +486,8 @@ Namespace Subtitles
         Dim n2 As FileInfo = New FileInfo(newFilename)
         Try
             ' FileInfo.MoveTo fails when the target exists, so an existing file at newFilename is
-            ' deleted first.
-            If n2.Exists Then n2.Delete()
+            ' deleted first, unless it is the source itself under another letter case.
+            If n2.Exists AndAlso Not String.Equals(n1.FullName, n2.FullName, StringComparison.OrdinalIgnoreCase) Then n2.Delete()
             ' With no file on disk, only the stored name changes.
             If n1.Exists Then n1.MoveTo(newFilename)
             FullFileName = newFilename

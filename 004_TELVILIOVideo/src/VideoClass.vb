@@ -54,6 +54,8 @@ Public Class VideoClass
             m_fileNameExtension = ""
             m_path = ""
             m_duration = 0.0
+            m_likelySubtitleFile = Nothing
+            m_moviebytesize = 0
             ' -1 marks season or episode as unknown, and the subtitle search skips its season and
             ' episode bonus when either is -1.
             m_season = -1
@@ -267,8 +269,8 @@ Public Class VideoClass
 
             fiNeu = New IO.FileInfo(newFilename)
             ' MoveTo fails when the target exists, so an existing file at the new name is deleted
-            ' first.
-            If (fiNeu.Exists) Then
+            ' first, unless it is the video itself under another letter case.
+            If (fiNeu.Exists AndAlso Not String.Equals(fiOld.FullName, fiNeu.FullName, StringComparison.OrdinalIgnoreCase)) Then
                 fiNeu.Delete() ' File will be moved.
             End If
             fiOld.MoveTo(newFilename)

@@ -49,7 +49,7 @@ Public Class VideoPlayerClass
     End Sub
 
     Public Sub MoveRelative(Optional ByVal ms As Double = 0) Implements IVideoViewer.MoveRelative
-        If Me.Position + ms >= 0 And Me.Position + ms < 1 Then
+        If Me.Position + ms >= 0 And Me.Position + ms < Me.getDuration Then
             MyBase.Ctlcontrols.currentPosition = (Me.Position + ms) / 1000
         End If
     End Sub

@@ -26,6 +26,7 @@ Imports System.Windows.Forms
             ' Catch reports it.
             Dim dd As RegistryKey = Registry.LocalMachine.OpenSubKey(RegPath)
             Dim TargetDir As String = CStr(dd.GetValue("TARGETDIR"))
+            dd.Close()
             Dim vpsel As New VideoPlayers.ChangeVideoPlayer()
             ' The player name is appended with no separator, e.g. TARGETDIR "C:\TELVILIO\" plus "VLC"
             ' gives "C:\TELVILIO\VLC".

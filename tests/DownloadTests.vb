@@ -41,6 +41,9 @@ Public Class DownloadTests
         Assert.Equal("Another.Film.2009.eng.srt", found.Subtitles.Single().SubFileName)
         Assert.Equal("2009", found.Subtitles.Single().MovieYear)
         Assert.Empty(subs.Search(New Results(), ByName("another film", "ell")).Subtitles)
+        Dim noData As New Results()
+        noData.Subtitles = Nothing
+        Assert.False(noData.Found)
         Assert.Equal("200 OK", subs.LogOut().status)
         Assert.Equal("", subs.Token)
         Dim probe = XmlRpcProxyGen.Create(Of IServiceProbe)()

@@ -94,6 +94,8 @@ Public Class ProgramToolTests
         Assert.Contains("The process has finished.", UI.Shown.Last())
         Assert.Equal({4500L, 83000L}, {Subs(1).StartPosition, Subs(20).StartPosition})
         Assert.Equal("", f.SubtitlesDG.Rows(4).ErrorText)
+        Click(f, "UndoToolStripMenuItem_Click")
+        Assert.Equal({82000L, 16000L}, {Subs(20).StartPosition, Subs(4).EndPosition})
 
         f.Adjust2SpinEdit.Value = 1
         Click(f, "AdjustButton_Click")

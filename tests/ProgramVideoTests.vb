@@ -93,6 +93,17 @@ Public Class ProgramVideoTests
         Assert.Equal("", f.AudioTrackLB.Text)
     End Sub
 
+    <Fact> Public Sub FpsAnchorsFromTheVideoNeedARow()
+        f.SubtitlesDG.CurrentCell = f.SubtitlesDG.Rows(9).Cells(0)
+        Click(f, "RecynchTimeBT3_Click")
+        Assert.Equal(10D, f.RecynchSub3.Value)
+        f.SubtitlesDG.CurrentCell = Nothing
+        For Each anchor As String In {"RecynchTimeBT2_Click", "RecynchTimeBT3_Click", "RecynchTimeBT4_Click"}
+            Click(f, anchor)
+            Assert.StartsWith("Error", UI.Shown.Single())
+        Next
+    End Sub
+
     <Fact> Public Sub SaveOffersTheVideoNameAndCommonNameRenamesBoth()
         Subs(0).Line1 = "Edited"
         UI.Answer = DialogResult.Yes

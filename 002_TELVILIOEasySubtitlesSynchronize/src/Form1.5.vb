@@ -146,6 +146,7 @@ Partial Public Class Form1
         Dim nameForm As New CommonNameForm(direct, _
          m_workingProj.FindBestFilenameForVideoAndSubs(TELVILIOVideo.FileName, TELVILIOVideo.FileNameExtension, TELVILIOVideo.Episode, TELVILIOVideo.Season))
         nameForm.ShowDialog()
+        nameForm.Dispose()
         nameForm = Nothing
 
         ' An empty common name after the dialog means nothing is renamed.
@@ -438,7 +439,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Opens a web address or a document as the desktop does. On Unix, where Mono's shell start
     ''' never reaches the desktop's opener, xdg-open is started with the target as its one argument;
-    ''' elsewhere the shell opens it. False when no process was started; failures throw.
+    ''' elsewhere the shell opens it, perhaps in a program already running. Failures throw.
     ''' </summary>
     Friend Shared Function ShellOpen(ByVal target As String) As Boolean
         If Environment.OSVersion.Platform = PlatformID.Unix Then
@@ -446,7 +447,8 @@ Partial Public Class Form1
             opener.UseShellExecute = False
             Return Process.Start(opener) IsNot Nothing
         End If
-        Return Process.Start(target) IsNot Nothing
+        Process.Start(target)
+        Return True
     End Function
 
     Private Sub HelpToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem.Click
@@ -529,8 +531,8 @@ Partial Public Class Form1
             iEnd = sourceFile.LastIndexOf("^^^^%%")
 
             ' A missing marker gives -1 for both, and a single marker gives equal positions.
-            ' Either case throws into the empty Catch, so a failed check shows no message even
-            ' when silentVersion is False.
+            ' Either case throws into the Catch, which shows the failure only when silentVersion
+            ' is False.
             If iStart >= iEnd Then
                 Throw New Exception()
             End If
@@ -543,7 +545,7 @@ Partial Public Class Form1
             Me.Invoke(lDelegate, s)
 
         Catch ex As Exception
-
+            If Not silentVersion Then Me.Invoke(New MethodInvoker(Sub() MessageBox.Show("Unable to check for a newer version." & Environment.NewLine & ex.Message, "Check for Updates", MessageBoxButtons.OK, MessageBoxIcon.Error)))
         End Try
     End Sub
 

@@ -46,6 +46,7 @@ Partial Public Class Form1
                         ' Reset on each drop so the flag does not carry over from an earlier file.
                         m_donotAskForTheLikelyFile = False
                         OpenSubtitlesFile(tmpStr, "")
+                        Exit For
                     ElseIf tmpFileInfo.Extension.ToUpper = ".AVI" _
                          Or tmpFileInfo.Extension.ToUpper = ".MPG" _
                          Or tmpFileInfo.Extension.ToUpper = ".MPEG" _
@@ -70,12 +71,11 @@ Partial Public Class Form1
                         TELVILIOVideo.FullFileName = tmpStr
                         m_donotAskForTheLikelyFile = False
                         OpenVideofile()
+                        Exit For
                     End If
                 End If
-                ' Sits outside the If, so only the first dropped path is ever examined. If that
-                ' path is missing or has an unlisted extension, nothing opens, even when a later
-                ' file would match.
-                Exit For
+                ' Only the first dropped file that opens is taken; a missing path or an unlisted
+                ' extension passes on to the next one.
             Next
         End If
     End Sub
@@ -414,17 +414,18 @@ Partial Public Class Form1
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         Catch ex As Exception
             ' The failure count is a field, so it persists across calls. There are up to five
-            ' recursive retries 20 ms apart. On the sixth failure the count resets, the video is
-            ' stopped and restarted through PlayBT_Click, and the error is shown.
+            ' recursive retries 20 ms apart. On the sixth failure the video is stopped and
+            ' restarted once through PlayBT_Click, whose own failed read is not retried; then the
+            ' count resets and the error is shown.
             m_durationAttempts += 1
             If m_durationAttempts < 6 Then
                 Thread.Sleep(20)
                 getVideoDuration()
-            Else
-                m_durationAttempts = 0
+            ElseIf m_durationAttempts = 6 Then
                 StopVideo()
                 Thread.Sleep(40)
                 PlayBT_Click(Me, New EventArgs())
+                m_durationAttempts = 0
                 MessageBox.Show(ex.Message + Environment.NewLine + "Please stop the video and started it again.", "Error getting video duration", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try

@@ -487,6 +487,9 @@ Partial Public Class Form1
                 MessageBox.Show("The index of the subtitles must be smaller or equal to " & m_workingProj.Subtitles.SubtitlesList.Count.ToString & ".", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
+            ' The clone is taken after the input checks and before the overlap repair, so
+            ' rejected input leaves the undo state untouched and Undo also reverts the repair.
+            CloneSubtitles()
             If m_workingProj.Subtitles.getErrorCount(Subtitles.Errors.Overlap) > 0 Then
                 m_workingProj.Subtitles.RepairOverlaps()
                 RefreshData()
@@ -497,9 +500,6 @@ Partial Public Class Form1
                 MessageBox.Show("The First and Last spoken subtitles must be not Overlaping or Invalid." & Environment.NewLine & "Please repair the first and/or the last subtitles. ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
-            ' The clone is taken only after validation, so rejected input leaves the undo state
-            ' untouched.
-            CloneSubtitles()
             ' Converts the 1-based spin values to 0-based list indices.
             m_workingProj.Subtitles.Adjust(Me.Adjust1SpinEdit.Value - 1, n1, Me.Adjust2SpinEdit.Value - 1, n2)
             MessageBox.Show("The process has finished.", "Adjust", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -67,7 +67,7 @@ Partial Public Class Form1
 
     Private Sub RecynchTime1_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RecynchTime1.EditValueChanged
         Try
-            m_workingProj.Subtitles.SuggestFrameChange(1, HelpClass.GetMilliseconds(Convert.ToDateTime(RecynchTime1.EditValue)), Framesfrom(1), FramesTo(1))
+            m_workingProj.Subtitles.SuggestFrameChange(0, HelpClass.GetMilliseconds(Convert.ToDateTime(RecynchTime1.EditValue)), Framesfrom(1), FramesTo(1))
             pollforChangeRate()
         Catch ex As Exception
             ' EditValueChanged also fires while the form is loading its values, and errors raised
@@ -83,9 +83,9 @@ Partial Public Class Form1
             Dim askDate As New Date
             askDate = askDate.AddMilliseconds(TELVILIOVideo.CurrentPosition)
             RecynchTime2.EditValue = askDate
-            ' The grid row index is 0-based and the spin edit shows a 1-based subtitle number.
-            RecynchSub2.Value = SubtitlesDG.CurrentRow.Index + 1
             Try
+                ' The grid row index is 0-based and the spin edit shows a 1-based subtitle number.
+                RecynchSub2.Value = SubtitlesDG.CurrentRow.Index + 1
                 m_workingProj.Subtitles.SuggestFrameChange(SubtitlesDG.CurrentRow.Index, CInt(TELVILIOVideo.CurrentPosition), Framesfrom(2), FramesTo(2))
             Catch ex As Exception
                 System.Windows.Forms.MessageBox.Show(ex.Message, "Error", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
@@ -112,8 +112,12 @@ Partial Public Class Form1
             Dim askDate As New Date
             askDate = askDate.AddMilliseconds(TELVILIOVideo.CurrentPosition)
             RecynchTime3.EditValue = askDate
-            RecynchSub3.Value = SubtitlesDG.CurrentRow.Index + 1
-            m_workingProj.Subtitles.SuggestFrameChange(SubtitlesDG.CurrentRow.Index, CInt(TELVILIOVideo.CurrentPosition), Framesfrom(3), FramesTo(3))
+            Try
+                RecynchSub3.Value = SubtitlesDG.CurrentRow.Index + 1
+                m_workingProj.Subtitles.SuggestFrameChange(SubtitlesDG.CurrentRow.Index, CInt(TELVILIOVideo.CurrentPosition), Framesfrom(3), FramesTo(3))
+            Catch ex As Exception
+                System.Windows.Forms.MessageBox.Show(ex.Message, "Error", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+            End Try
             RecynchLabel3.Text = Framesfrom(3).ToString & " --> " & FramesTo(3).ToString
         End If
     End Sub
@@ -124,6 +128,9 @@ Partial Public Class Form1
             RecynchLabel3.Text = Framesfrom(3).ToString & " --> " & FramesTo(3).ToString
             pollforChangeRate()
         Catch ex As Exception
+            If Not m_isLoading Then
+                System.Windows.Forms.MessageBox.Show(ex.Message, "Error", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+            End If
         End Try
     End Sub
 
@@ -133,8 +140,12 @@ Partial Public Class Form1
             Dim askDate As New Date
             askDate = askDate.AddMilliseconds(TELVILIOVideo.CurrentPosition)
             RecynchTime4.EditValue = askDate
-            RecynchSub4.Value = SubtitlesDG.CurrentRow.Index + 1
-            m_workingProj.Subtitles.SuggestFrameChange(SubtitlesDG.CurrentRow.Index, CInt(TELVILIOVideo.CurrentPosition), Framesfrom(4), FramesTo(4))
+            Try
+                RecynchSub4.Value = SubtitlesDG.CurrentRow.Index + 1
+                m_workingProj.Subtitles.SuggestFrameChange(SubtitlesDG.CurrentRow.Index, CInt(TELVILIOVideo.CurrentPosition), Framesfrom(4), FramesTo(4))
+            Catch ex As Exception
+                System.Windows.Forms.MessageBox.Show(ex.Message, "Error", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+            End Try
             RecynchLabel4.Text = Framesfrom(4).ToString & " --> " & FramesTo(4).ToString
         End If
     End Sub
@@ -145,6 +156,9 @@ Partial Public Class Form1
             RecynchLabel4.Text = Framesfrom(4).ToString & " --> " & FramesTo(4).ToString
             pollforChangeRate()
         Catch ex As Exception
+            If Not m_isLoading Then
+                System.Windows.Forms.MessageBox.Show(ex.Message, "Error", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+            End If
         End Try
     End Sub
 

@@ -110,9 +110,10 @@ Partial Public Class Form1
    Public Function DownloadSubtitle(ByVal index As Integer) As Byte()
       Try
 
-         Dim client As New System.Net.WebClient()
-         Dim array As Byte() = client.DownloadData(results.Subtitles(index).ZipDownloadLink)
-         Return array
+         Using client As New System.Net.WebClient()
+            Dim array As Byte() = client.DownloadData(results.Subtitles(index).ZipDownloadLink)
+            Return array
+         End Using
       Catch ex As Exception
          MsgBox(ex.Message)
          Return Nothing
@@ -134,7 +135,10 @@ Partial Public Class Form1
             fileName = Me.results.Subtitles(index).SubFileName
             contents = Me.m_SubsContents.Item(Me.results.Subtitles(index).IDSubtitleFile).contents
          Else
-            Dim file As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(New System.IO.MemoryStream(DownloadSubtitle(index)))
+            ' A failed download has already shown its error.
+            Dim zipData As Byte() = DownloadSubtitle(index)
+            If zipData Is Nothing Then Exit Try
+            Dim file As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(New System.IO.MemoryStream(zipData))
             Try
                Dim e_ As Ionic.Zip.ZipEntry
                For Each e_ In file

@@ -70,10 +70,9 @@ Public Class TimeEditCell
             ' The new row's empty cell arrives as DBNull; it is turned into the zero DateTime so
             ' editing can still start.
             If initialFormattedValue Is DBNull.Value Then initialFormattedValue = New DateTime()
-            Dim invariantCulture As CultureInfo = System.Globalization.CultureInfo.InvariantCulture()
-            ' The text must match Style.Format exactly under the invariant culture; any mismatch
-            ' falls to the catch and the editor shows the zero DateTime.
-            _dateEditingControl.EditValue = DateTime.ParseExact(CStr(initialFormattedValue), Me.Style.Format, invariantCulture)
+            ' The text must match Style.Format exactly under the culture the grid formatted it
+            ' with; any mismatch falls to the catch and the editor shows the zero DateTime.
+            _dateEditingControl.EditValue = DateTime.ParseExact(CStr(initialFormattedValue), Me.Style.Format, dataGridViewCellStyle.FormatProvider)
 
         Catch ex As Exception
             _dateEditingControl.EditValue = New DateTime()

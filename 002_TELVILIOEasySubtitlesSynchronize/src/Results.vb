@@ -34,11 +34,11 @@ Public Class Results
         Set(ByVal value As List(Of SearchResult))
             ' Set on every assignment, even when no hits arrive.
             _lastSearch = Now
-            ' With Append on, which is the default, new hits are added to the list. With it off,
-            ' the list is replaced.
+            ' With Append on, which is the default, new hits are added to the list (Nothing adds
+            ' none). With it off, the list is replaced.
             If Not _append Then
                 _data = value
-            Else
+            ElseIf value IsNot Nothing Then
                 _data.AddRange(value)
             End If
             Try

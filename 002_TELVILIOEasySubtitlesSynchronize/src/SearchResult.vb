@@ -57,7 +57,7 @@ Public Structure SearchResult
     ''' </summary>
     Public Property MovieName() As String
         Get
-            If m_MovieName.Trim <> "" Then
+            If m_MovieName IsNot Nothing AndAlso m_MovieName.Trim <> "" Then
                 Return m_MovieName
             Else
                 Return m_MovieNameEng

@@ -13,9 +13,9 @@ Public Class HelpClass
         ' IgnoreCase lets "2X05" and "s02e05" match the patterns alike.
         Dim reg_ex As New Regex(RegPattern, RegexOptions.IgnoreCase Or RegexOptions.Compiled)
         Dim reg_m As Match = reg_ex.Match(InputString)
-        While reg_m.Success
+        If reg_m.Success Then
             Return reg_m.Groups(key).ToString
-        End While
+        End If
         Return ""
     End Function
 
@@ -23,7 +23,7 @@ Public Class HelpClass
     ''' True when the token is worth keeping: not blank, not a language code, quality tag or
     ''' release-group word. Nothing gives False.
     ''' </summary>
-    Public Shared Function IsNotBadWorld(ByVal param As String) As Boolean
+    Public Shared Function IsNotBadWord(ByVal param As String) As Boolean
         If param Is Nothing Then Return False
         Dim upparam, lowparam As String
         upparam = param.ToUpper
@@ -215,7 +215,7 @@ Public Class HelpClass
     ''' Counts from the default DateTime, so values under one day round-trip through
     ''' GetMilliseconds; negative input throws.
     ''' </summary>
-    Public Shared Function GetdDatetimeFromMilliseconds(ByVal ms As Integer) As DateTime
+    Public Shared Function GetDatetimeFromMilliseconds(ByVal ms As Integer) As DateTime
         Dim d As New DateTime
         d = d.AddMilliseconds(ms)
         Return d

@@ -37,7 +37,7 @@ Public Class WorkingProjectTests
     <Fact> Public Sub InfoListsCountsAndVideo()
         Dim w As New WorkingProjectClass()
         w.Subtitles = Load(1000, 2000, "a", 3000, 4000, "b")
-        w.Subtitles.IncreaseErrorCount(Errors.Overlap)
+        w.Subtitles.IncreaseErrorCount(Errors.OverlapingSub)
         Dim info As String = w.getInfo("/v/film.avi", 61000, 23.976)
         Assert.Contains("Number of Subtitles                 : 2", info)
         Assert.Contains("Overlapping Subtitles         : 1", info)
@@ -98,7 +98,7 @@ Public Class HelpAndVideoTests
         Assert.Equal({-1, -1}, {HelpClass.getSeason("film.avi"), HelpClass.getEpisode("film.avi")})
         Assert.Equal("S02E05", HelpClass.ConvertEpisSeason("2x5"))
         Assert.True(HelpClass.isSeasonAndEpisode("S01E00"))
-        Assert.False(HelpClass.IsNotBadWorld("HDTV"))
+        Assert.False(HelpClass.IsNotBadWord("HDTV"))
     End Sub
 
     <Fact> Public Sub VideoPicksTheLikelySubtitlesAndRenames()

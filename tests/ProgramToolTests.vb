@@ -41,7 +41,7 @@ Public Class ProgramToolTests
         f.MoveSubSpinEdit.EditValue = -500
         Click(f, "MoveSubButton_Click")
         Assert.Equal({27000L, 59000L}, {Subs(10).StartPosition, Subs(11).StartPosition})
-        Assert.Equal(Subs(21).StartPosition2, f.Adjust2TimeEdit.EditValue)
+        Assert.Equal(Subs(21).StartDateTime, f.Adjust2TimeEdit.EditValue)
 
         f.TabControl1.SelectedTabPage = f.TabPageChangeStart
         Assert.Equal(New DateTime().AddMilliseconds(59000), f.ChangeStartTimeEdit.EditValue)

@@ -27,7 +27,7 @@ Public Class SubtitlesReadWriteTests
             s.LoadDataFromFile("{25}{50}Hello|World" & vbCrLf & "{75}{100}Alone" & vbCrLf & "{100}{125}" & vbCrLf)
             Assert.Equal({1000L, 3000L, 4000L}, Starts(s))
             Assert.Equal({2000L, 4000L, 5000L}, Ends(s))
-            Assert.Equal(Errors.Empty, s(2).ErrorCode)
+            Assert.Equal(Errors.EmptySubtitle, s(2).ErrorCode)
             Assert.Equal("World", s(0).Line2)
             Assert.Equal("Alone", s(1).Line1)
         Finally
@@ -65,7 +65,7 @@ Public Class SubtitlesReadWriteTests
         Assert.True(s(0).isInvalidSubtitle())
         Assert.ThrowsAny(Of ApplicationException)(Sub() SubtitleClass.ConvertTimeToMS("00:01,000"))
         s.AddSRT({"2", "00:00:03,000 --> 00:00:04,000"}, 2)
-        Assert.Equal(Errors.Invalid, s(1).ErrorCode)
+        Assert.Equal(Errors.InvalidSubtitle, s(1).ErrorCode)
         Assert.True(s(1).HasSmallDuration())
 
         Dim empty As String = Path.Combine(UI.TempDir(), "empty.srt")
@@ -202,7 +202,7 @@ Public Class SubtitlesNavigationTests
 
     <Fact> Public Sub GapsAndErrorsAreFoundBothWays()
         Dim s = Load(1000, 2000, "a", 2500, 3000, "b", 30000, 31000, "c", 60000, 61000, "d")
-        s(1).ErrorCode = Errors.Overlap
+        s(1).ErrorCode = Errors.OverlapingSub
         s.setGaps()
         Assert.Equal(2, s.GapsCount())
         Assert.Equal(2, s.GetNextGap(0))

@@ -186,13 +186,13 @@ Partial Public Class Form1
         m_workingProj.Subtitles.clearErrors()
         TabControl1.SelectedTabPageIndex = 0
         ' This needs at least one subtitle, because index 0 is read unconditionally.
-        RecynchTime1.EditValue = m_workingProj.Subtitles.Subtitle(0).StartPosition2
+        RecynchTime1.EditValue = m_workingProj.Subtitles.Subtitle(0).StartDateTime
         Adjust1SpinEdit.Value = 1
         ' The adjust spin edits are 1-based and the list is 0-based, hence the -1 below. With 250
         ' subtitles, Adjust2 is 250 and reads Subtitle(249).
         Adjust2SpinEdit.Value = m_workingProj.Subtitles.SubtitlesList.Count
-        Adjust1TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Adjust1SpinEdit.Value - 1).StartPosition2
-        Adjust2TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Adjust2SpinEdit.Value - 1).StartPosition2
+        Adjust1TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Adjust1SpinEdit.Value - 1).StartDateTime
+        Adjust2TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Adjust2SpinEdit.Value - 1).StartDateTime
         CloneSubtitles()   ' need to clone subs after loading the file, in order to be able to revert
         '' Initialise the Split option parameters
         Split_FirstSubSecondFile = 0

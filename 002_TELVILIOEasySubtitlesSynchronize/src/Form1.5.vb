@@ -213,12 +213,12 @@ Partial Public Class Form1
     Private Sub MergeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MergeToolStripMenuItem.Click
         If SubtitlesDG.CurrentRow Is Nothing Then Exit Sub
 
-        Dim merge_StartPositionTemp As DateTime = m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndPosition2.AddSeconds(1)
+        Dim merge_StartPositionTemp As DateTime = m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndDateTime.AddSeconds(1)
 
         Merge_doMerge = 0
         ' The default merge point is one second after the end of the current last subtitle. The
         ' dialog reads and can change this shared value.
-        Merge_StartPosition = m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndPosition2.AddSeconds(1)
+        Merge_StartPosition = m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndDateTime.AddSeconds(1)
 
         Dim mergeDialog As New MergeForm
         mergeDialog.ShowDialog()

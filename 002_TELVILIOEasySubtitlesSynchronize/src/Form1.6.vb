@@ -140,7 +140,7 @@ Partial Public Class Form1
         End If
         Try
             Me.ManualSynchIndex.Value = m_workingProj.Subtitles.Subtitle(Me.SubtitlesDG.CurrentRow.Index).Index
-            Me.ManualSynchTimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Me.SubtitlesDG.CurrentRow.Index).StartPosition2
+            Me.ManualSynchTimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Me.SubtitlesDG.CurrentRow.Index).StartDateTime
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -181,7 +181,7 @@ Partial Public Class Form1
         End If
         Try
             Me.Adjust1SpinEdit.Value = m_workingProj.Subtitles.Subtitle(Me.SubtitlesDG.CurrentRow.Index).Index
-            Me.Adjust1TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Me.SubtitlesDG.CurrentRow.Index).StartPosition2
+            Me.Adjust1TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Me.SubtitlesDG.CurrentRow.Index).StartDateTime
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -222,7 +222,7 @@ Partial Public Class Form1
         End If
         Try
             Me.Adjust2SpinEdit.Value = m_workingProj.Subtitles.Subtitle(Me.SubtitlesDG.CurrentRow.Index).Index
-            Me.Adjust2TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Me.SubtitlesDG.CurrentRow.Index).StartPosition2
+            Me.Adjust2TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Me.SubtitlesDG.CurrentRow.Index).StartDateTime
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

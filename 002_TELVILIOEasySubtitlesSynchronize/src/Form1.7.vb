@@ -150,7 +150,7 @@ Partial Public Class Form1
         With Me.StartPositionColumn
             ' The time columns bind to the date values that the time editors change. The
             ' millisecond values are shown only as tooltips.
-            .DataPropertyName = "StartPosition2"
+            .DataPropertyName = "StartDateTime"
             .HeaderText = "Begin"
             .Width = 90
             .DefaultCellStyle.BackColor = System.Drawing.Color.Linen
@@ -158,7 +158,7 @@ Partial Public Class Form1
         SubtitlesDG.Columns.Add(Me.StartPositionColumn)
 
         With Me.EndPositionColumn
-            .DataPropertyName = "EndPosition2"
+            .DataPropertyName = "EndDateTime"
             .HeaderText = "End"
             .Width = 90
             .DefaultCellStyle.BackColor = System.Drawing.Color.Linen
@@ -246,9 +246,9 @@ Partial Public Class Form1
             .clearErrors()
 
             For n = 0 To .Count - 1
-                .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.None
+                .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.NoError
                 If .Subtitle(n).IsLarge Then
-                    .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.Large
+                    .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.LargeSub
                 End If
 
                 If .Subtitle(n).HasSmallDuration Then
@@ -256,14 +256,14 @@ Partial Public Class Form1
                 End If
 
                 If .Subtitle(n).isInvalidSubtitle Then
-                    .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.Invalid
+                    .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.InvalidSubtitle
                 End If
 
                 If n < .Count - 1 Then
                     ' An end equal to the next start counts as an overlap, so subtitles must be
                     ' strictly separated.
                     If .Subtitle(n).EndPosition >= .Subtitle(n + 1).StartPosition Then
-                        .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.Overlap
+                        .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.OverlapingSub
                     End If
                 End If
 
@@ -271,17 +271,17 @@ Partial Public Class Form1
                     ' Start times must strictly increase. A start equal to the previous start is
                     ' flagged too.
                     If .Subtitle(n).StartPosition <= .Subtitle(n - 1).StartPosition Then
-                        .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.Overlap
+                        .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.OverlapingSub
                     End If
                 End If
 
                 If .Subtitle(n).IsEmpty Then
-                    .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.Empty
+                    .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.EmptySubtitle
                 End If
 
                 ' Range is checked only once the video duration is known.
                 If TELVILIOVideo.Duration > 0 And (.Subtitle(n).StartPosition > TELVILIOVideo.Duration Or .Subtitle(n).EndPosition > TELVILIOVideo.Duration) Then
-                    .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.OutOfRange
+                    .Subtitle(n).ErrorCode = TELVILIO.Subtitles.Errors.OutOfVideoDuration
                 End If
 
                 If SubtitlesDG.Rows.Count >= n And SubtitlesDG.Rows.Count > 0 Then SubtitlesDG.Rows(n).ErrorText = .Subtitle(n).ErrorDescription
@@ -295,7 +295,7 @@ Partial Public Class Form1
 
                 ' These counts feed getErrorCount, which the Adjust and manual-synch actions use
                 ' to decide whether to run RepairOverlaps first.
-                If .Subtitle(n).ErrorCode <> TELVILIO.Subtitles.Errors.None Then .IncreaseErrorCount(.Subtitle(n).ErrorCode)
+                If .Subtitle(n).ErrorCode <> TELVILIO.Subtitles.Errors.NoError Then .IncreaseErrorCount(.Subtitle(n).ErrorCode)
             Next
         End With
     End Sub
@@ -352,7 +352,7 @@ Partial Public Class Form1
             End If
             ' After a shift, the second adjust time is refreshed from the last spoken subtitle's
             ' start.
-            Adjust2TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Adjust2SpinEdit.Value - 1).StartPosition2
+            Adjust2TimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(Adjust2SpinEdit.Value - 1).StartDateTime
             If TELVILIOVideo.VideoState = TELVILIO.Video.VideoState.Paused Then GoToASubtitle(SubtitlesDG.CurrentRow.Index, True, 0)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -372,7 +372,7 @@ Partial Public Class Form1
             CloneSubtitles()
             ' Overlaps are repaired before synchronising. The decision rests on the counts from
             ' the last error pass.
-            If m_workingProj.Subtitles.getErrorCount(Subtitles.Errors.Overlap) > 0 Then
+            If m_workingProj.Subtitles.getErrorCount(Subtitles.Errors.OverlapingSub) > 0 Then
                 m_workingProj.Subtitles.RepairOverlaps()
                 RefreshData()
             End If
@@ -395,7 +395,7 @@ Partial Public Class Form1
     Private Sub ManualSynchAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManualSynchAdd.Click
         Dim ss As New TELVILIO.Subtitles.SubtitleClass
         ss.Index = Me.ManualSynchIndex.Value
-        ss.StartPosition2 = Convert.ToDateTime(ManualSynchTimeEdit.EditValue)
+        ss.StartDateTime = Convert.ToDateTime(ManualSynchTimeEdit.EditValue)
 
         Dim posIndex, errorPosition As Integer
         ' The loop stops at the first entry whose index or start time matches. An index match
@@ -406,7 +406,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         If errorPosition > -1 Then
-            MessageBox.Show("There is already a subtitle with time " & ss.StartPosition2.ToString("HH:mm:ss:fff") & " to the list", "Time Exists", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show("There is already a subtitle with time " & ss.StartDateTime.ToString("HH:mm:ss:fff") & " to the list", "Time Exists", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
 
@@ -414,7 +414,7 @@ Partial Public Class Form1
 
         Dim itmText(2) As String
         itmText(0) = ss.Index.ToString
-        itmText(1) = ss.StartPosition2.ToString("HH:mm:ss:fff")
+        itmText(1) = ss.StartDateTime.ToString("HH:mm:ss:fff")
         Dim itm As New ListViewItem(itmText)
 
         Me.ManualSynchLV.Items.Add(itm)
@@ -490,13 +490,13 @@ Partial Public Class Form1
             ' The clone is taken after the input checks and before the overlap repair, so
             ' rejected input leaves the undo state untouched and Undo also reverts the repair.
             CloneSubtitles()
-            If m_workingProj.Subtitles.getErrorCount(Subtitles.Errors.Overlap) > 0 Then
+            If m_workingProj.Subtitles.getErrorCount(Subtitles.Errors.OverlapingSub) > 0 Then
                 m_workingProj.Subtitles.RepairOverlaps()
                 RefreshData()
             End If
             ' The reference lines' error codes are tested only after any overlap repair above.
-            If m_workingProj.Subtitles.Subtitle(Me.Adjust2SpinEdit.Value - 1).ErrorCode = Subtitles.Errors.Overlap Or m_workingProj.Subtitles.Subtitle(Me.Adjust2SpinEdit.Value - 1).ErrorCode = Subtitles.Errors.Invalid _
-                Or m_workingProj.Subtitles.Subtitle(Me.Adjust1SpinEdit.Value - 1).ErrorCode = Subtitles.Errors.Overlap Or m_workingProj.Subtitles.Subtitle(Me.Adjust1SpinEdit.Value - 1).ErrorCode = Subtitles.Errors.Invalid Then
+            If m_workingProj.Subtitles.Subtitle(Me.Adjust2SpinEdit.Value - 1).ErrorCode = Subtitles.Errors.OverlapingSub Or m_workingProj.Subtitles.Subtitle(Me.Adjust2SpinEdit.Value - 1).ErrorCode = Subtitles.Errors.InvalidSubtitle _
+                Or m_workingProj.Subtitles.Subtitle(Me.Adjust1SpinEdit.Value - 1).ErrorCode = Subtitles.Errors.OverlapingSub Or m_workingProj.Subtitles.Subtitle(Me.Adjust1SpinEdit.Value - 1).ErrorCode = Subtitles.Errors.InvalidSubtitle Then
                 MessageBox.Show("The First and Last spoken subtitles must be not Overlaping or Invalid." & Environment.NewLine & "Please repair the first and/or the last subtitles. ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
@@ -546,9 +546,9 @@ Partial Public Class Form1
                 ' With "all" selected, the editor shows the first subtitle's start; otherwise it
                 ' shows the current row's. Any failure, such as an empty list or no current row,
                 ' leaves the editor as it was.
-                Me.ChangeStartTimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(0).StartPosition2
+                Me.ChangeStartTimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(0).StartDateTime
             Else
-                Me.ChangeStartTimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(SubtitlesDG.CurrentRow.Index).StartPosition2
+                Me.ChangeStartTimeEdit.EditValue = m_workingProj.Subtitles.Subtitle(SubtitlesDG.CurrentRow.Index).StartDateTime
             End If
         Catch ex As Exception
         End Try

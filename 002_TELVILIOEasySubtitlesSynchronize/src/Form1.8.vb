@@ -314,7 +314,7 @@ Partial Public Class Form1
             ' starts 50 ms after the last end and runs to 4600 ms after it, so a last end of
             ' 3600000 gives 3600050 to 3604600.
             If m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).Line1 <> "Repair and Synchronization by" And m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).Line2.IndexOf("Easy Subtitles Synchronizer") < 0 Then
-                m_workingProj.Subtitles.AddSubtile(New telvilio.Subtitles.SubtitleClass(m_workingProj.Subtitles.Count, m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndPosition + CLng(50), m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndPosition + CLng(4600), "Repair and Synchronization by", "Easy Subtitles Synchronizer " & currVersion))
+                m_workingProj.Subtitles.AddSubtitle(New telvilio.Subtitles.SubtitleClass(m_workingProj.Subtitles.Count, m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndPosition + CLng(50), m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndPosition + CLng(4600), "Repair and Synchronization by", "Easy Subtitles Synchronizer " & currVersion))
             Else
                 m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).Line2 = "Easy Subtitles Synchronizer " & currVersion
             End If

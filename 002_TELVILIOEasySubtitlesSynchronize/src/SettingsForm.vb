@@ -144,7 +144,7 @@ Public Class SettingsForm
         Me.maxLengthOneLineSpinEdit.Value = TELVILIO.Settings.SettingsClass.MaxLengthOneLine
         ' The TimeEdit edits a DateTime shown as HH:mm:ss:fff, so the stored Gap is converted to a
         ' DateTime here and converted back in ApplySettingsButton_Click.
-        Me.GapTimeEdit.EditValue = HelpClass.GetdDatetimeFromMilliseconds(CType(TELVILIO.Settings.SettingsClass.Gap, Integer))
+        Me.GapTimeEdit.EditValue = HelpClass.GetDatetimeFromMilliseconds(CType(TELVILIO.Settings.SettingsClass.Gap, Integer))
 
 
         ' Autoplay is kept as the integer 1 or 0, not as a Boolean.

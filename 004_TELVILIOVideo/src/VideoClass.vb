@@ -218,7 +218,7 @@ Public Class VideoClass
                     For k As Integer = 0 To CaptionName.Count - 1
                         If _
                             movieNameElemente(q).Trim().ToUpper() = CaptionName(k).Trim().ToUpper() And _
-                            HelpClass.IsNotBadWorld(movieNameElemente(q).Trim()) Then
+                            HelpClass.IsNotBadWord(movieNameElemente(q).Trim()) Then
                             Treffer += 1
                         End If
                     Next

@@ -30,7 +30,7 @@ Public Class SubtitleClass
             m_start = value
         End Set
     End Property
-    Public Property StartPosition2() As DateTime
+    Public Property StartDateTime() As DateTime
         Get
             Dim t1 As DateTime = New DateTime
 
@@ -65,7 +65,7 @@ Public Class SubtitleClass
             m_end = value
         End Set
     End Property
-    Public Property EndPosition2() As DateTime
+    Public Property EndDateTime() As DateTime
         Get
             Dim t2 As New DateTime
             Try
@@ -433,11 +433,9 @@ Public Class SubtitleClass
         m_gap = False
     End Sub
     Public Shared Function Clone(ByVal Subtitle As SubtitleClass) As SubtitleClass
-        Dim cln As SubtitleClass
         ' All fields are value types or strings, so the shallow copy can be edited without
         ' affecting the original.
-        cln = CType(Subtitle.MemberwiseClone(), SubtitleClass)
-        Return cln
+        Return CType(Subtitle.MemberwiseClone(), SubtitleClass)
     End Function
 End Class
 End Namespace

@@ -260,7 +260,7 @@ Namespace Subtitles
 
     ''' <summary>
     ''' Scores each video file in the subtitle's folder. Every equal word pair scores one point
-    ''' (case-insensitive, only for words HelpClass.IsNotBadWorld accepts), so repeated words count
+    ''' (case-insensitive, only for words HelpClass.IsNotBadWord accepts), so repeated words count
     ''' more than once; a matching season and episode adds 5. Ties go to the first file found, and
     ''' when no file scores above 0 the result is "". Only the file name is returned, not the path.
     ''' </summary>
@@ -270,7 +270,7 @@ Namespace Subtitles
         Dim dir As IO.DirectoryInfo = New IO.DirectoryInfo(Path)
         Dim files() As IO.FileInfo
 
-        Dim words() As String = FileNameWithoutExtension.Split(New [Char]() {"."c, "-"c, "_"c, " "c, "+"c})
+        Dim words() As String = FileNameWithoutExtension.Split(HelpClass.Separators)
         Dim tmp() As String
 
         files = dir.GetFiles
@@ -296,13 +296,11 @@ Namespace Subtitles
                  files(index).Extension.ToUpper = ".BIN" Or _
                  files(index).Extension.ToUpper = ".BSF" Then
 
-                ' Video names are split on HelpClass.Separators, while the subtitle name is split
-                ' on its own five characters.
                 tmp = files(index).Name.Replace(files(index).Extension, "").Split(HelpClass.Separators)
                 For i As Integer = 0 To words.Count - 1
                     For j As Integer = 0 To tmp.Count - 1
                         If words(i).Trim.ToUpper = tmp(j).Trim.ToUpper And _
-                            HelpClass.IsNotBadWorld(words(i).Trim) Then
+                            HelpClass.IsNotBadWord(words(i).Trim) Then
                             point = point + 1
                         End If
                     Next
@@ -369,10 +367,9 @@ Namespace Subtitles
 
     Public Sub LoadDataFromFile(ByVal data As String)
         Dim index As Integer
-        Dim allLines_contents As String = data
         ' CRLF, a bare line feed and a bare carriage return each end a line, whatever the system's
         ' own line end is.
-        Dim allLines() As String = allLines_contents.Split(New String() {vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
+        Dim allLines() As String = data.Split(New String() {vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
         Dim subLines As String
         m_subtitles.Clear()
 
@@ -426,26 +423,26 @@ Namespace Subtitles
     End Sub
 
     Public Sub CreateSubtitlesFile(ByVal filename As String)
-        Dim CurrentDo As SubtitleClass
+        Dim current As SubtitleClass
         Dim str1 As New System.Text.StringBuilder
         ' An ".srt" ending, in any case, gives SRT output. Every other name is written in the brace
         ' format.
         If filename.ToUpper.EndsWith(".SRT") Then
             For index As Integer = 0 To m_subtitles.Count - 1
-                CurrentDo = Subtitle(index)
-                str1.Append(CurrentDo.Index)
+                current = Subtitle(index)
+                str1.Append(current.Index)
                 str1.Append(ControlChars.CrLf)
                 '00:02:19,960 --> 00: 02: 21,400
-                str1.Append(CurrentDo.StartPosition2.ToString("HH:mm:ss,fff"))
+                str1.Append(current.StartDateTime.ToString("HH:mm:ss,fff"))
                 str1.Append(" --> ")
-                str1.Append(CurrentDo.EndPosition2.ToString("HH:mm:ss,fff"))
+                str1.Append(current.EndDateTime.ToString("HH:mm:ss,fff"))
                 str1.Append(ControlChars.CrLf)
-                If CurrentDo.Line1.Trim <> "" Then
-                    str1.Append(CurrentDo.Line1)
+                If current.Line1.Trim <> "" Then
+                    str1.Append(current.Line1)
                     str1.Append(ControlChars.CrLf)
                 End If
-                If CurrentDo.Line2.Trim <> "" Then
-                    str1.Append(CurrentDo.Line2)
+                If current.Line2.Trim <> "" Then
+                    str1.Append(current.Line2)
                     str1.Append(ControlChars.CrLf)
                 End If
                 ' A blank line goes between blocks but not after the last one; the CrLf after the
@@ -454,9 +451,9 @@ Namespace Subtitles
             Next index
         Else
             For index As Integer = 0 To m_subtitles.Count - 1
-                CurrentDo = Subtitle(index)
+                current = Subtitle(index)
                 ' CInt rounds half to even. "|" is written even when Line2 is empty.
-                str1.Append("{" & CInt(CurrentDo.StartPosition / SubsRate) & "}{" & CInt(CurrentDo.EndPosition / SubsRate) & "}" & CurrentDo.Line1 & "|" & CurrentDo.Line2)
+                str1.Append("{" & CInt(current.StartPosition / SubsRate) & "}{" & CInt(current.EndPosition / SubsRate) & "}" & current.Line1 & "|" & current.Line2)
                 str1.Append(ControlChars.CrLf)
             Next index
         End If
@@ -515,7 +512,7 @@ Namespace Subtitles
         m_subtitles.Add(New SubtitleClass(Line, Index))
     End Sub
 
-    Public Sub AddSubtile(ByVal subtitle As SubtitleClass)
+    Public Sub AddSubtitle(ByVal subtitle As SubtitleClass)
         Dim index As Integer
         ' Index is set to the 1-based position the item will take. AddSRT and AddSUB keep the
         ' index they are given.
@@ -1029,7 +1026,7 @@ Namespace Subtitles
         Next
     End Sub
 
-    Public Sub Adjust(ByVal fistIndex As Integer, ByVal firstTime As Integer, ByVal lastIndex As Integer, ByVal lastTime As Integer)
+    Public Sub Adjust(ByVal firstIndex As Integer, ByVal firstTime As Integer, ByVal lastIndex As Integer, ByVal lastTime As Integer)
 
         ' most probably all subtitles arn't just before the 1st of after the last.
         'therefore we ll make the subtitles max equal to the end of this 'adjustment'
@@ -1038,7 +1035,7 @@ Namespace Subtitles
         Dim newChange As Long
         ' Step 1 shifts everything so the first anchor starts at firstTime, with negative shifts
         ' clamped as in MoveSubsUpOrDown.
-        change = firstTime - Subtitle(fistIndex).StartPosition
+        change = firstTime - Subtitle(firstIndex).StartPosition
         MoveSubsUpOrDown(change, 0)
 
 
@@ -1052,10 +1049,10 @@ Namespace Subtitles
         ' Step 3 spreads that error linearly, from 0 at firstTime to the full amount at lastIndex.
         ' Example: firstTime 10000, last anchor now at 70000, lastTime 70600 gives change 600, and
         ' a subtitle at 40000 moves 300.
-        For index As Integer = fistIndex + 1 To lastIndex
+        For index As Integer = firstIndex + 1 To lastIndex
             TimeSpent = Subtitle(index).StartPosition - firstTime
             ' This / is floating division, and the result is rounded into a Long. When lastIndex >
-            ' fistIndex, the last anchor must start after firstTime; a TimeIntervall of 0 gives an
+            ' firstIndex, the last anchor must start after firstTime; a TimeIntervall of 0 gives an
             ' infinite or NaN quotient and the conversion throws OverflowException.
             newChange = TimeSpent / TimeIntervall * change
             Subtitle(index).StartPosition = Subtitle(index).StartPosition + newChange

@@ -76,7 +76,7 @@ Namespace Subtitles
                     ' Duration is in milliseconds. Zero or less prints " - " but the raw value is
                     ' still shown in brackets.
                     If (Duration > 0) Then
-                        Msg += HelpClass.GetdDatetimeFromMilliseconds(Duration).ToString("HH:mm:ss:fff")
+                        Msg += HelpClass.GetDatetimeFromMilliseconds(Duration).ToString("HH:mm:ss:fff")
                     Else
                         Msg += " - "
                     End If
@@ -120,13 +120,13 @@ Namespace Subtitles
                 ' Split_FirstSubSecondFile is 1-based. With 5, the first file gets indices 0 to 3
                 ' (subtitles 1 to 4) and the second file starts at index 4.
                 For i As Integer = 0 To Split_FirstSubSecondFile - 2
-                    T1.AddSubtile(SubtitleClass.Clone(Me.Subtitles(i)))
+                    T1.AddSubtitle(SubtitleClass.Clone(Me.Subtitles(i)))
                 Next
                 T1.CreateSubtitlesFile(Split_FirstFilename)
                 Dim T2 As New SubtitlesClass()
                 T2.FullFileName = Split_SecondFilename
                 For i As Integer = Split_FirstSubSecondFile - 1 To Me.Subtitles.Count - 1
-                    T2.AddSubtile(SubtitleClass.Clone(Me.Subtitles(i)))
+                    T2.AddSubtitle(SubtitleClass.Clone(Me.Subtitles(i)))
                 Next
                 ' Only the second file is retimed; 0 is T2's own first index, so its numbering
                 ' starts fresh, not at the original position.
@@ -148,14 +148,14 @@ Namespace Subtitles
             ' Unlike Split, this has no re-entry guard or Catch, so load and retime errors reach
             ' the caller.
             T.OpenFileAndStore("")
-            ' Captured before appending, so NumberOfSubtitles + 1 is the old count, which is the
+            ' Captured before appending, so lastIndexBeforeMerge + 1 is the old count, which is the
             ' index of the first merged subtitle. With 10 existing subtitles, retiming starts at
             ' index 10 and leaves the originals untouched.
-            Dim NumberOfSubtitles As Integer = Me.Subtitles.Count - 1
+            Dim lastIndexBeforeMerge As Integer = Me.Subtitles.Count - 1
             For i As Integer = 0 To T.Count - 1
-                Me.Subtitles.AddSubtile(SubtitleClass.Clone(T.Subtitle(i)))
+                Me.Subtitles.AddSubtitle(SubtitleClass.Clone(T.Subtitle(i)))
             Next
-            Me.Subtitles.ChangeStart(Merge_StartPosition, NumberOfSubtitles + 1)
+            Me.Subtitles.ChangeStart(Merge_StartPosition, lastIndexBeforeMerge + 1)
             T = Nothing
 
             MessageBox.Show("Merge procedure has finished.", "Merge", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -235,7 +235,7 @@ Namespace Subtitles
                 Dim Words As String() = fileName.Split(HelpClass.Separators)
                 FinalFilename = ""
                 For i As Integer = 0 To Words.Count() - 1
-                    If (HelpClass.IsNotBadWorld(Words(i).Trim) And Not HelpClass.isSeasonAndEpisode(Words(i).Trim())) Then
+                    If (HelpClass.IsNotBadWord(Words(i).Trim) And Not HelpClass.isSeasonAndEpisode(Words(i).Trim())) Then
                         If (Not FinalFilename.Trim = "") Then
                             FinalFilename += Settings.SettingsClass.WordsSeparator
                         End If
@@ -283,12 +283,6 @@ Public Enum Errors
     EmptySubtitle
     InvalidSubtitle
     OutOfVideoDuration
-    None = NoError
-    Overlap = OverlapingSub
-    Large = LargeSub
-    Empty = EmptySubtitle
-    Invalid = InvalidSubtitle
-    OutOfRange = OutOfVideoDuration
 End Enum
 
 

@@ -11,7 +11,7 @@ Partial Public Class Form1
 
    Private Delegate Sub TrackBarPosition(ByVal s As Integer)
 
-   Private Delegate Sub CommandLineOpenDelagate()
+   Private Delegate Sub CommandLineOpenDelegate()
    Private Delegate Sub StopVideoDelegate()
    Private Delegate Sub returnVersionDelegate(ByVal response As String)
 
@@ -37,19 +37,19 @@ Partial Public Class Form1
       defaultRowStyle.BackColor = Color.NavajoWhite
       Me.DownloadDG.RowsDefaultCellStyle = defaultRowStyle
 
-      Dim starts As New DataGridViewTextBoxColumn()
-      starts.DataPropertyName = "MovieName"
-      starts.HeaderText = "Movie"
-      starts.Width = 108
-      starts.DefaultCellStyle.BackColor = Color.Bisque
-      Me.DownloadDG.Columns.Add(starts)
+      Dim movie As New DataGridViewTextBoxColumn()
+      movie.DataPropertyName = "MovieName"
+      movie.HeaderText = "Movie"
+      movie.Width = 108
+      movie.DefaultCellStyle.BackColor = Color.Bisque
+      Me.DownloadDG.Columns.Add(movie)
 
-      Dim text As New DataGridViewTextBoxColumn()
-      text.DataPropertyName = "SubFileName"
-      text.HeaderText = "Subs Filename"
-      text.Width = 254
-      text.DefaultCellStyle.BackColor = Color.Bisque
-      Me.DownloadDG.Columns.Add(text)
+      Dim subFileName As New DataGridViewTextBoxColumn()
+      subFileName.DataPropertyName = "SubFileName"
+      subFileName.HeaderText = "Subs Filename"
+      subFileName.Width = 254
+      subFileName.DefaultCellStyle.BackColor = Color.Bisque
+      Me.DownloadDG.Columns.Add(subFileName)
 
       Dim year As New DataGridViewTextBoxColumn()
       year.DataPropertyName = "MovieYear"
@@ -57,41 +57,41 @@ Partial Public Class Form1
       year.Width = 40
       Me.DownloadDG.Columns.Add(year)
 
-      Dim lan As New DataGridViewTextBoxColumn()
-      lan.DataPropertyName = "SubLanguageID"
-      lan.HeaderText = "Lan"
-      lan.Width = 30
-      Me.DownloadDG.Columns.Add(lan)
+      Dim language As New DataGridViewTextBoxColumn()
+      language.DataPropertyName = "SubLanguageID"
+      language.HeaderText = "Lan"
+      language.Width = 30
+      Me.DownloadDG.Columns.Add(language)
 
-      Dim meth As New DataGridViewTextBoxColumn()
-      meth.DataPropertyName = "SubFormat"
-      meth.HeaderText = "Type"
-      meth.Width = 38
-      Me.DownloadDG.Columns.Add(meth)
+      Dim subFormat As New DataGridViewTextBoxColumn()
+      subFormat.DataPropertyName = "SubFormat"
+      subFormat.HeaderText = "Type"
+      subFormat.Width = 38
+      Me.DownloadDG.Columns.Add(subFormat)
 
-      Dim times As New DataGridViewTextBoxColumn()
-      times.DataPropertyName = "SubDownloadsCnt"
-      times.HeaderText = "Down"
-      times.Width = 45
-      Me.DownloadDG.Columns.Add(times)
+      Dim downloads As New DataGridViewTextBoxColumn()
+      downloads.DataPropertyName = "SubDownloadsCnt"
+      downloads.HeaderText = "Down"
+      downloads.Width = 45
+      Me.DownloadDG.Columns.Add(downloads)
 
-      Dim rate As New DataGridViewTextBoxColumn()
-      rate.DataPropertyName = "SubRating"
-      rate.HeaderText = "Rate"
-      rate.Width = 40
-      Me.DownloadDG.Columns.Add(rate)
+      Dim rating As New DataGridViewTextBoxColumn()
+      rating.DataPropertyName = "SubRating"
+      rating.HeaderText = "Rate"
+      rating.Width = 40
+      Me.DownloadDG.Columns.Add(rating)
 
-      Dim tim As New DataGridViewTextBoxColumn()
-      tim.DataPropertyName = "SubSumCD"
-      tim.HeaderText = "CD"
-      tim.Width = 30
-      Me.DownloadDG.Columns.Add(tim)
+      Dim cds As New DataGridViewTextBoxColumn()
+      cds.DataPropertyName = "SubSumCD"
+      cds.HeaderText = "CD"
+      cds.Width = 30
+      Me.DownloadDG.Columns.Add(cds)
 
-      Dim tex As New DataGridViewTextBoxColumn()
-      tex.DataPropertyName = "MatchedBy"
-      tex.HeaderText = "Matched"
-      tex.Width = 62
-      Me.DownloadDG.Columns.Add(tex)
+      Dim matchedBy As New DataGridViewTextBoxColumn()
+      matchedBy.DataPropertyName = "MatchedBy"
+      matchedBy.HeaderText = "Matched"
+      matchedBy.Width = 62
+      Me.DownloadDG.Columns.Add(matchedBy)
 
       Me.DownloadDG.ContextMenuStrip = SearchContextMenuStrip
 
@@ -140,16 +140,16 @@ Partial Public Class Form1
             If zipData Is Nothing Then Exit Try
             Dim file As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(New System.IO.MemoryStream(zipData))
             Try
-               Dim e_ As Ionic.Zip.ZipEntry
-               For Each e_ In file
-                  If e_.FileName = Me.results.Subtitles(index).SubFileName Then
+               Dim entry As Ionic.Zip.ZipEntry
+               For Each entry In file
+                  If entry.FileName = Me.results.Subtitles(index).SubFileName Then
 
 
                      fileName = Me.results.Subtitles(index).SubFileName
 
 
                      Dim ms As New System.IO.MemoryStream
-                     e_.Extract(ms)
+                     entry.Extract(ms)
                      Dim sr As New System.IO.StreamReader(ms, System.Text.Encoding.Default)
                      sr.BaseStream.Position = 0
                      contents = sr.ReadToEnd
@@ -170,7 +170,7 @@ Partial Public Class Form1
                   Cursor = Cursors.WaitCursor
                Next
             Finally
-               If Not file Is Nothing Then TryCast(file, IDisposable).Dispose()
+               If Not file Is Nothing Then file.Dispose()
             End Try
 
 
@@ -211,7 +211,7 @@ Partial Public Class Form1
 
    End Sub
 
-   Private Sub DownloadFromOpensubtitlesgrToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadFromOpensubtitlesorgToolStripMenuItem.Click
+   Private Sub DownloadFromOpensubtitlesorgToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadFromOpensubtitlesorgToolStripMenuItem.Click
       If Me.DownloadDG.CurrentRow Is Nothing Then Return
 
       Try

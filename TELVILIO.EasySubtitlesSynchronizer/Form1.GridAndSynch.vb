@@ -134,7 +134,7 @@ Partial Public Class Form1
         Me.SubtitlesDG.ColumnHeadersDefaultCellStyle.Font = New System.Drawing.Font("Verdana", 9, System.Drawing.FontStyle.Bold)
         Me.SubtitlesDG.ColumnHeadersDefaultCellStyle.BackColor = System.Drawing.Color.Goldenrod
         Me.SubtitlesDG.RowHeadersDefaultCellStyle.BackColor = System.Drawing.Color.Goldenrod
-        Me.SubtitlesDG.RowsDefaultCellStyle.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(254, Byte), Integer), CType(CType(203, Byte), Integer), CType(CType(88, Byte), Integer))
+        Me.SubtitlesDG.RowsDefaultCellStyle.SelectionBackColor = System.Drawing.Color.FromArgb(254, 203, 88)
         Me.SubtitlesDG.RowsDefaultCellStyle.SelectionForeColor = System.Drawing.Color.Maroon
         Me.SubtitlesDG.ColumnHeadersHeight = 45
 
@@ -187,12 +187,12 @@ Partial Public Class Form1
         SubtitlesDG.Refresh()
     End Sub
 
-    Private Sub DataGridView1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles SubtitlesDG.CellValueChanged
+    Private Sub SubtitlesDG_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles SubtitlesDG.CellValueChanged
         RefreshData()
         Me.UndoToolStripMenuItem.Enabled = True
     End Sub
 
-    Private Sub DataGridView1_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles SubtitlesDG.DataError
+    Private Sub SubtitlesDG_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles SubtitlesDG.DataError
         ' Grid data errors raised while the form is closing are not shown.
         If Not Me.m_closing Then
             MessageBox.Show(e.Exception.Message, "Grid error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -203,7 +203,7 @@ Partial Public Class Form1
     ''' A click on the row header has ColumnIndex -1 and is treated as a click on column 0. The flag
     ''' is cleared again after GoToASubtitle returns.
     ''' </summary>
-    Private Sub DataGridView1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles SubtitlesDG.MouseDown
+    Private Sub SubtitlesDG_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles SubtitlesDG.MouseDown
         If m_navigationButton_clicked Then Exit Sub
 
         m_navigationButton_clicked = True
@@ -223,7 +223,7 @@ Partial Public Class Form1
     Private Sub SubtitlesDG_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SubtitlesDG.SelectionChanged
     End Sub
 
-    Private Sub DataGridView1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SubtitlesDG.MouseMove
+    Private Sub SubtitlesDG_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SubtitlesDG.MouseMove
         Dim selectedCell As DataGridView.HitTestInfo = SubtitlesDG.HitTest(e.X, e.Y)
         If selectedCell.Type = DataGridViewHitTestType.Cell Then
             ' Columns 1 and 2 are Begin and End because of the order formatGrid adds them. The
@@ -365,7 +365,7 @@ Partial Public Class Form1
 
 #Region "Manual Synchronisation"
 
-    Private Sub MManualSynchApplyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManualSynchApply.Click
+    Private Sub ManualSynchApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManualSynchApply.Click
         If SubtitlesDG.CurrentRow Is Nothing Then Exit Sub
 
         Try

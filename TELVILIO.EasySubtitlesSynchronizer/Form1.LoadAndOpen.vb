@@ -175,13 +175,13 @@ Partial Public Class Form1
             Exit Sub
         End Try
         Try
-            InitialiseFormAfterSubstitlesLoad()
+            InitialiseFormAfterSubtitlesLoad()
             RefreshData()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error refreshing form", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
-    Private Sub InitialiseFormAfterSubstitlesLoad()
+    Private Sub InitialiseFormAfterSubtitlesLoad()
         formatGrid()
         m_workingProj.Subtitles.clearErrors()
         TabControl1.SelectedTabPageIndex = 0

@@ -156,16 +156,16 @@ Partial Public Class Form1
 
         ' Subtitles are renamed and saved before the video is touched. If either step fails, the
         ' video file keeps its name.
-        Dim outerY As Boolean
-        outerY = m_workingProj.Subtitles.RenameFile(TELVILIOVideo.Path + "\" + WorkingProjectClass.CommonFileName + "." + m_workingProj.Subtitles.FileNameExtension)
+        Dim succeeded As Boolean
+        succeeded = m_workingProj.Subtitles.RenameFile(TELVILIOVideo.Path + "\" + WorkingProjectClass.CommonFileName + "." + m_workingProj.Subtitles.FileNameExtension)
 
-        If outerY = False Then
+        If succeeded = False Then
             InfoLabel.Text = m_workingProj.getInfo(TELVILIOVideo.FullFileName, CInt(TELVILIOVideo.Duration), TELVILIOVideo.FPS)
             Exit Sub
         End If
 
-        outerY = SaveSubtitles()
-        If outerY = False Then
+        succeeded = SaveSubtitles()
+        If succeeded = False Then
             InfoLabel.Text = m_workingProj.getInfo(TELVILIOVideo.FullFileName, CInt(TELVILIOVideo.Duration), TELVILIOVideo.FPS)
             Exit Sub
         End If
@@ -174,7 +174,7 @@ Partial Public Class Form1
         ' hold the file open during the rename.
         VideoPlayer.ClearVideoPlayer()
         System.Threading.Thread.Sleep(110)
-        outerY = TELVILIOVideo.RenameFile(TELVILIOVideo.Path + "\" + WorkingProjectClass.CommonFileName + "." + TELVILIOVideo.FileNameExtension)
+        succeeded = TELVILIOVideo.RenameFile(TELVILIOVideo.Path + "\" + WorkingProjectClass.CommonFileName + "." + TELVILIOVideo.FileNameExtension)
 
         ' Set before reopening, so OpenVideofile skips the question this flag gates for the
         ' renamed file.
@@ -212,8 +212,6 @@ Partial Public Class Form1
 
     Private Sub MergeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MergeToolStripMenuItem.Click
         If SubtitlesDG.CurrentRow Is Nothing Then Exit Sub
-
-        Dim merge_StartPositionTemp As DateTime = m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndDateTime.AddSeconds(1)
 
         Merge_doMerge = 0
         ' The default merge point is one second after the end of the current last subtitle. The
@@ -336,7 +334,7 @@ Partial Public Class Form1
 
         m_workingProj.Subtitles.LoadDataFromFile(m_workingProj.Subtitles.OriginalFileData)
 
-        InitialiseFormAfterSubstitlesLoad()
+        InitialiseFormAfterSubtitlesLoad()
         RefreshData()
 
         MessageBox.Show("Original data reloaded.", _
@@ -514,7 +512,7 @@ Partial Public Class Form1
     End Sub
 
     Public Sub ReturnVersion()
-        Dim lDelegate As New returnVersionDelegate(AddressOf getOrdEFGDetails)
+        Dim lDelegate As New returnVersionDelegate(AddressOf CompareWithCurrentVersion)
         Try
             Dim s() As Object
             Dim iStart As Integer, iEnd As Integer
@@ -541,7 +539,7 @@ Partial Public Class Form1
             s(0) = sourceFile.Substring(iStart + 6, iEnd - iStart - 6)
 
             ' This thread is not the UI thread, so the result is marshalled with Invoke. The
-            ' single element of s becomes the version argument of getOrdEFGDetails.
+            ' single element of s becomes the version argument of CompareWithCurrentVersion.
             Me.Invoke(lDelegate, s)
 
         Catch ex As Exception
@@ -562,7 +560,7 @@ Partial Public Class Form1
         Return res
     End Function
 
-    Public Sub getOrdEFGDetails(ByVal version As String)
+    Public Sub CompareWithCurrentVersion(ByVal version As String)
         Try
             ' The comparison is on plain strings, so any text different from currVersion counts as
             ' a newer version.
@@ -624,7 +622,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Comline()
         System.Threading.Thread.Sleep(20)
-        Dim d As New CommandLineOpenDelagate(AddressOf CommandLineOpen)
+        Dim d As New CommandLineOpenDelegate(AddressOf CommandLineOpen)
         Me.Invoke(d)
     End Sub
     Private Sub CommandLineOpen()

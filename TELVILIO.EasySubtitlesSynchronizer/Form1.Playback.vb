@@ -678,7 +678,7 @@ Partial Public Class Form1
 
             Try
                 If (TELVILIOVideo.VideoState <> VideoState.Stop) Then
-                    GoToPosition((CDbl((VideoPlayer.Position + moveTime))))
+                    GoToPosition(VideoPlayer.Position + moveTime)
                 End If
             Catch exception As System.Exception
             Finally
@@ -772,11 +772,11 @@ Partial Public Class Form1
             Case VideoState.Playing
                 ' setSubtitlePosition refuses positions past Duration. In the Stop state it is not
                 ' called at all, and only the grid cursor moves.
-                If Not setSubtitlePosition(CType(position_ms, Integer), index) Then
+                If Not setSubtitlePosition(position_ms, index) Then
                     Return False
                 End If
             Case VideoState.Mute
-                If Not setSubtitlePosition(CType(position_ms, Integer), index) Then
+                If Not setSubtitlePosition(position_ms, index) Then
                     Return False
                 End If
                 PlaySleepAndPause()

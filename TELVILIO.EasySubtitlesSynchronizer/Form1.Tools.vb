@@ -314,7 +314,7 @@ Partial Public Class Form1
             ' starts 50 ms after the last end and runs to 4600 ms after it, so a last end of
             ' 3600000 gives 3600050 to 3604600.
             If m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).Line1 <> "Repair and Synchronization by" And m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).Line2.IndexOf("Easy Subtitles Synchronizer") < 0 Then
-                m_workingProj.Subtitles.AddSubtitle(New telvilio.Subtitles.SubtitleClass(m_workingProj.Subtitles.Count, m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndPosition + CLng(50), m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndPosition + CLng(4600), "Repair and Synchronization by", "Easy Subtitles Synchronizer " & currVersion))
+                m_workingProj.Subtitles.AddSubtitle(New telvilio.Subtitles.SubtitleClass(m_workingProj.Subtitles.Count, m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndPosition + 50, m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).EndPosition + 4600, "Repair and Synchronization by", "Easy Subtitles Synchronizer " & currVersion))
             Else
                 m_workingProj.Subtitles.Subtitle(m_workingProj.Subtitles.Count - 1).Line2 = "Easy Subtitles Synchronizer " & currVersion
             End If
@@ -413,14 +413,14 @@ Partial Public Class Form1
 
         results = New Results
         Me.Cursor = Cursors.WaitCursor
-        Dim flagforeach As Integer = 0
+        Dim searchNumber As Integer = 0
         Dim TimesFindNoResults As Integer = 0
         If TELVILIOVideo.FullFileName <> "" And SettingsClass.SearchSubsByHash Then
             Dim b As New MovieHasher
             Dim s As String = b.ComputeHash2(TELVILIOVideo.FullFileName)
 
             For lang As Integer = 0 To SettingsClass.LanguageList.Count - 1
-                flagforeach += 1
+                searchNumber += 1
                 DownloadStatusLB.Text = "Searching by moviehash. Language: " & SettingsClass.LanguageList(lang) & "..."
                 Application.DoEvents()
 
@@ -438,7 +438,7 @@ Partial Public Class Form1
 
                 If results.ErrorMes <> "" Then
                     TimesFindNoResults += 1
-                    System.Windows.Forms.MessageBox.Show(flagforeach.ToString & ". " & results.ErrorMes, "Error searching for subtitles (language : " & SettingsClass.LanguageList(lang) & ")", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+                    System.Windows.Forms.MessageBox.Show(searchNumber.ToString & ". " & results.ErrorMes, "Error searching for subtitles (language : " & SettingsClass.LanguageList(lang) & ")", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
                     ' On the fourth failed hash search the session is logged out and the loop
                     ' stops. The check at the name search then skips name searching too.
                     If TimesFindNoResults > 3 Then
@@ -454,7 +454,7 @@ Partial Public Class Form1
         Me.Cursor = Cursors.WaitCursor
         If TimesFindNoResults <= 3 And VideoTitleSearchTB.Text.Trim <> "" And SettingsClass.SearchSubsByName Then
             For lang As Integer = 0 To SettingsClass.LanguageList.Count - 1
-                flagforeach += 1
+                searchNumber += 1
                 DownloadStatusLB.Text = "Searching by name. Language: " & SettingsClass.LanguageList(lang) & "..."
                 Application.DoEvents()
 
@@ -469,7 +469,7 @@ Partial Public Class Form1
 
                 If results.ErrorMes <> "" Then
                     TimesFindNoResults += 1
-                    System.Windows.Forms.MessageBox.Show(flagforeach.ToString & ". " & results.ErrorMes, "Error searching for subtitles by name (language : " & SettingsClass.LanguageList(lang) & ")", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+                    System.Windows.Forms.MessageBox.Show(searchNumber.ToString & ". " & results.ErrorMes, "Error searching for subtitles by name (language : " & SettingsClass.LanguageList(lang) & ")", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
                     ' The counter still includes the hash-search failures. With three languages,
                     ' the name search stops once the total reaches 2. With one language, the
                     ' threshold is 0, so the first error stops it.

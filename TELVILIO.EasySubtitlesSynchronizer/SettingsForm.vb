@@ -7,7 +7,7 @@ Public Class SettingsForm
     Dim m_maxLengthTwoLines As Integer
     Dim m_maxLengthOneLine As Integer
     Dim m_AutoPlay As Integer
-    Dim m_WordsSeper As String
+    Dim m_WordsSeparator As String
 
     Private Sub SettingsForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.EncodingReadComboBox.Properties.Items.Add("Default")
@@ -175,7 +175,7 @@ Public Class SettingsForm
             Me.WordsSeperCB.SelectedIndex = 0
             TELVILIO.Settings.SettingsClass.WordsSeparator = " "
         End If
-        m_WordsSeper = TELVILIO.Settings.SettingsClass.WordsSeparator
+        m_WordsSeparator = TELVILIO.Settings.SettingsClass.WordsSeparator
 
         If TELVILIO.Settings.SettingsClass.FirstFromVideo = 0 Then
             Me.FirstFromVideoCB.Checked = False
@@ -247,7 +247,7 @@ Public Class SettingsForm
         TELVILIO.Settings.SettingsClass.MaxLengthTwoLines = m_maxLengthTwoLines
         TELVILIO.Settings.SettingsClass.MaxLengthOneLine = m_maxLengthOneLine
         TELVILIO.Settings.SettingsClass.VideoAutoPlay = m_AutoPlay
-        TELVILIO.Settings.SettingsClass.WordsSeparator = m_WordsSeper
+        TELVILIO.Settings.SettingsClass.WordsSeparator = m_WordsSeparator
 
         If Me.FirstFromVideoCB.Checked = False Then
             TELVILIO.Settings.SettingsClass.FirstFromVideo = 0
@@ -360,17 +360,17 @@ Public Class SettingsForm
 
     ''' <summary>
     ''' Indexes 0 to 3 follow the designer items Space, Nothing, Underscore, Minus. Any other index
-    ''' leaves m_WordsSeper unchanged.
+    ''' leaves m_WordsSeparator unchanged.
     ''' </summary>
     Private Sub WordsSeperCB_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WordsSeperCB.SelectedIndexChanged
         If Me.WordsSeperCB.SelectedIndex = 0 Then
-            m_WordsSeper = " "
+            m_WordsSeparator = " "
         ElseIf Me.WordsSeperCB.SelectedIndex = 1 Then
-            m_WordsSeper = ""
+            m_WordsSeparator = ""
         ElseIf Me.WordsSeperCB.SelectedIndex = 2 Then
-            m_WordsSeper = "_"
+            m_WordsSeparator = "_"
         ElseIf Me.WordsSeperCB.SelectedIndex = 3 Then
-            m_WordsSeper = "-"
+            m_WordsSeparator = "-"
         End If
     End Sub
 

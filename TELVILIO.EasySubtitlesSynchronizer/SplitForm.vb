@@ -16,22 +16,15 @@ Public Class SplitForm
         LastSubfirstFile.Text = Convert.ToString(Form1.Split_FirstSubSecondFile - 1)
         FirstFilenameLabel.Text = Form1.Split_FirstFilename
 
-        Dim _time As Date
-        Dim _lastsubSecondFile As Integer
-
-        _lastsubSecondFile = Form1.Split_FirstSubSecondFile
-
         ' Minimum 2 leaves at least subtitle 1 in the first file.
         FirstSubSecondFileSpinEdit.Properties.MinValue = 2
         FirstSubSecondFileSpinEdit.Properties.MaxValue = Form1.Split_LastSubSecondFile
 
-        FirstSubSecondFileSpinEdit.Value = _lastsubSecondFile
+        FirstSubSecondFileSpinEdit.Value = Form1.Split_FirstSubSecondFile
         LastSubSecondFileLabel.Text = Form1.Split_LastSubSecondFile
         SecondFilenameLabel.Text = Form1.Split_SecondFilename
 
-        _time = Form1.Split_TimeOfTheFirstSubSecondTime
-
-        FirstSubSecondfileTimeEdit.EditValue = _time
+        FirstSubSecondfileTimeEdit.EditValue = Form1.Split_TimeOfTheFirstSubSecondTime
 
 
         ' 0 means no split; only the Split button sets -1, so closing any other way leaves 0.

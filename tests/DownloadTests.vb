@@ -96,7 +96,7 @@ Public Class DownloadTests
         End Try
 
         Dim record As String = FakeOpener()
-        Click(f, "DownloadFromOpensubtitlesgrToolStripMenuItem_Click")
+        Click(f, "DownloadFromOpensubtitlesorgToolStripMenuItem_Click")
         Assert.Matches("^1:http://127\.0\.0\.1:8765/subtitles/\d+$", Opened(record, 1).Single())
 
         Dim token As String = CType(f.GetType().GetField("m_openSubs", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), OpenSubsClass).Token

@@ -117,7 +117,7 @@ Public Class ProgramToolTests
         f.ManualSynchLV.Items(1).Selected = True
         Click(f, "ManualSynchRemove_Click")
         Assert.Equal("10", f.ManualSynchLV.Items.Cast(Of ListViewItem).Single().Text)
-        Click(f, "MManualSynchApplyButton_Click")
+        Click(f, "ManualSynchApply_Click")
         Assert.Equal(25000L, Subs(9).StartPosition)
         Assert.Equal(2000L, Subs(0).StartPosition)
         f.ManualSynchIndex.Value = 1

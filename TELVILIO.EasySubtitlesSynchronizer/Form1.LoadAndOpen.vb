@@ -300,7 +300,7 @@ Partial Public Class Form1
         Dim version As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(Path.GetDirectoryName(Application.ExecutablePath) & "\EasySubtitlesSynchronizer.exe")
         currVersion = version.FileVersion
         ' The player must be initialised before its name is read on the next line.
-        VideoPlayer.PlayerInisialization()
+        VideoPlayer.PlayerInitialization()
         Me.Text = Me.Text & " " & currVersion & " with " & VideoPlayer.GetVideoPlayerName()
         Label25.Cursor = Cursors.Hand
         Label26.Cursor = Cursors.Hand

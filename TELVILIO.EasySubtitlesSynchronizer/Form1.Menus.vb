@@ -406,11 +406,11 @@ Partial Public Class Form1
 
     Private Sub GoToNextAudioTrackToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoToNextAudioTrackToolStripMenuItem.Click
         ' With one track or none there is nothing to switch.
-        If VideoPlayer.AudioTrucksCount() <= 1 Then Exit Sub
+        If VideoPlayer.AudioTracksCount() <= 1 Then Exit Sub
 
         ' Track selection wraps around: past the last track goes back to 0, and before 0 goes to
         ' the last track.
-        If VideoPlayer.CurrentAudioTrackIndex() = VideoPlayer.AudioTrucksCount() - 1 Then
+        If VideoPlayer.CurrentAudioTrackIndex() = VideoPlayer.AudioTracksCount() - 1 Then
             AudioTrackLB.Text = "Audio Track : " + VideoPlayer.ChangeAudiotrack(0)
         Else
             AudioTrackLB.Text = "Audio Track : " + VideoPlayer.ChangeAudiotrack(VideoPlayer.CurrentAudioTrackIndex() + 1)
@@ -420,10 +420,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub GoToPreviousAudioTrackToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoToPreviousAudioTrackToolStripMenuItem.Click
-        If VideoPlayer.AudioTrucksCount() <= 1 Then Exit Sub
+        If VideoPlayer.AudioTracksCount() <= 1 Then Exit Sub
 
         If VideoPlayer.CurrentAudioTrackIndex() = 0 Then
-            AudioTrackLB.Text = "Audio Track : " + VideoPlayer.ChangeAudiotrack(VideoPlayer.AudioTrucksCount() - 1)
+            AudioTrackLB.Text = "Audio Track : " + VideoPlayer.ChangeAudiotrack(VideoPlayer.AudioTracksCount() - 1)
         Else
             AudioTrackLB.Text = "Audio Track : " + VideoPlayer.ChangeAudiotrack(VideoPlayer.CurrentAudioTrackIndex() - 1)
 

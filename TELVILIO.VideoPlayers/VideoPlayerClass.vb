@@ -10,7 +10,7 @@ Public Class VideoPlayerClass
         MyBase.New()
     End Sub
 
-    Public Sub PlayerInisialization() Implements IVideoViewer.PlayerInisialization
+    Public Sub PlayerInitialization() Implements IVideoViewer.PlayerInitialization
         Me.windowlessVideo = False
         Me.fullScreen = False
         Me.Ctlenabled = True
@@ -119,7 +119,7 @@ Public Class VideoPlayerClass
     ''' <summary>
     ''' Audio track switching is not supported, so these members return 0 or an empty string.
     ''' </summary>
-    Public Function AudioTrucksCount() As Integer Implements IVideoViewer.AudioTrucksCount
+    Public Function AudioTracksCount() As Integer Implements IVideoViewer.AudioTracksCount
         Return 0
     End Function
 

@@ -17,7 +17,7 @@ End Module
 Public Class PlayerTests
     <Fact> Public Sub PlaysPausesSeeksMutesAndStopsInMilliseconds()
         Dim p As New VideoPlayerClass()
-        p.PlayerInisialization()
+        p.PlayerInitialization()
         Assert.Equal("none", p.uiMode)
         Assert.Equal(0, p.AddVideo(WriteAvi(Path.Combine(UI.TempDir(), "clip.avi"), 250, 40000)))
         Assert.Equal(10000.0, p.getDuration(), 3)

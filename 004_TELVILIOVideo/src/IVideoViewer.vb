@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 ''' </summary>
 Public Interface IVideoViewer
 
-    Sub PlayerInisialization()
+    Sub PlayerInitialization()
     Sub StopVideo()
     Sub PlayPauseVideo(ByVal play As Boolean)
     Sub PlayVideo(ByVal PlayListPosition As Integer)
@@ -33,7 +33,7 @@ Public Interface IVideoViewer
     Function GetVideoPlayerName() As String
 
 
-    Function AudioTrucksCount() As Integer
+    Function AudioTracksCount() As Integer
     Function ChangeAudiotrack(ByVal index As Integer) As String
     Function CurrentAudioTrackIndex() As Integer
     Function currentAudiotrackdescription() As String

@@ -41,7 +41,7 @@ Partial Public Class Form1
                 TELVILIOVideo.Duration = VideoPlayer.getDuration
                 If TELVILIOVideo.Duration > 0 Then SetDuration()
             Else
-                If TELVILIOVideo.VideoState = TELVILIO.Video.VideoState.None Then
+                If TELVILIOVideo.VideoState = TELVILIO.Video.VideoState.Stopped Then
                     Exit Sub
                 Else
                     TELVILIOVideo.CurrentPosition = VideoPlayer.Position
@@ -321,7 +321,7 @@ Partial Public Class Form1
                     setSubtitlePosition(VideoTrackBar.Value, ind)
                     setNewpositionToDataGrid(ind, 0)
                     PlaySleepAndPause()
-                Case TELVILIO.Video.VideoState.None
+                Case TELVILIO.Video.VideoState.Stopped
                     VideoTrackBar.Value = 0
             End Select
         End If

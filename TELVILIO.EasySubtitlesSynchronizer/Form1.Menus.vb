@@ -287,7 +287,7 @@ Partial Public Class Form1
         SubtitlesDG.CurrentCell = SubtitlesDG.Rows(nextError).Cells(0)
         ' The video seeks to the error only when it is not stopped. Otherwise only the selected
         ' cell moves.
-        If TELVILIOVideo.VideoState <> TELVILIO.Video.VideoState.[Stop] Then GoToASubtitle(nextError, True, 0)
+        If TELVILIOVideo.VideoState <> TELVILIO.Video.VideoState.Stopped Then GoToASubtitle(nextError, True, 0)
     End Sub
 
     Private Sub GoToThePreviousErrorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoToThePreviousErrorToolStripMenuItem.Click
@@ -296,21 +296,21 @@ Partial Public Class Form1
         ' Previous-error and previous-gap select column 3, while next-error and next-gap select
         ' column 0.
         SubtitlesDG.CurrentCell = SubtitlesDG.Rows(prevError).Cells(3)
-        If TELVILIOVideo.VideoState <> TELVILIO.Video.VideoState.[Stop] Then GoToASubtitle(prevError, True, 0)
+        If TELVILIOVideo.VideoState <> TELVILIO.Video.VideoState.Stopped Then GoToASubtitle(prevError, True, 0)
     End Sub
 
     Private Sub GoToTheNextGapToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoToTheNextGapToolStripMenuItem.Click
         If SubtitlesDG.CurrentRow Is Nothing Then Exit Sub
         Dim nextGap As Integer = m_workingProj.Subtitles.GetNextGap(SubtitlesDG.CurrentRow.Index)
         SubtitlesDG.CurrentCell = SubtitlesDG.Rows(nextGap).Cells(0)
-        If TELVILIOVideo.VideoState <> TELVILIO.Video.VideoState.[Stop] Then GoToASubtitle(nextGap, True, 0)
+        If TELVILIOVideo.VideoState <> TELVILIO.Video.VideoState.Stopped Then GoToASubtitle(nextGap, True, 0)
     End Sub
 
     Private Sub GoToThePreviousGapToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoToThePreviousGapToolStripMenuItem.Click
         If SubtitlesDG.CurrentRow Is Nothing Then Exit Sub
         Dim prevGap As Integer = m_workingProj.Subtitles.GetPreviousGap(SubtitlesDG.CurrentRow.Index)
         SubtitlesDG.CurrentCell = SubtitlesDG.Rows(prevGap).Cells(3)
-        If TELVILIOVideo.VideoState <> TELVILIO.Video.VideoState.[Stop] Then GoToASubtitle(prevGap, True, 0)
+        If TELVILIOVideo.VideoState <> TELVILIO.Video.VideoState.Stopped Then GoToASubtitle(prevGap, True, 0)
     End Sub
 #End Region
 
@@ -397,7 +397,7 @@ Partial Public Class Form1
     Private Sub GoToLastSubtitleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoToLastSubtitleToolStripMenuItem.Click
         ' When paused, the jump goes to the second-to-last subtitle with False. Otherwise it goes
         ' to the last subtitle with True.
-        If TELVILIOVideo.VideoState = TELVILIO.Video.VideoState.Pause Then
+        If TELVILIOVideo.VideoState = TELVILIO.Video.VideoState.Paused Then
             GoToASubtitle(m_workingProj.Subtitles.Count - 2, False, 0)
         Else
             GoToASubtitle(m_workingProj.Subtitles.Count - 1, True, 0)

@@ -326,7 +326,7 @@ Partial Public Class Form1
             If TELVILIOVideo.FileName Is Nothing Then
                 Exit Sub
             End If
-            ' Mute acts as the paused state. Pausing sets it, and Play resumes from it without
+            ' Pausing sets the paused state, and Play resumes from it without
             ' restarting. Only Stop restarts from position 0.
             Select Case TELVILIOVideo.VideoState
                 Case VideoState.Playing
@@ -334,14 +334,14 @@ Partial Public Class Form1
                     ' after playback resumes.
                     stopTimer()
                     VideoPlayer.PlayPauseVideo(False)
-                    TELVILIOVideo.VideoState = VideoState.Mute
+                    TELVILIOVideo.VideoState = VideoState.Paused
                     PlayBT.Image = My.Resources.Resources.Start_2
-                Case VideoState.Mute
+                Case VideoState.Paused
                     VideoPlayer.PlayPauseVideo(True)
                     TELVILIOVideo.VideoState = VideoState.Playing
                     startTimer()
                     PlayBT.Image = My.Resources.Resources.Pause
-                Case VideoState.Stop
+                Case VideoState.Stopped
                     VideoTrackBar.Value = 0 ''' inittrackbar
                     VideoPlayer.PlayVideo(TELVILIOVideo.PlayListPosition)
                     TELVILIOVideo.VideoState = VideoState.Playing
@@ -366,7 +366,7 @@ Partial Public Class Form1
         Try
             '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
             '''''''''''''''''''''''''' read duration for portable media object
-            If TELVILIOVideo.VideoState = VideoState.Stop Then
+            If TELVILIOVideo.VideoState = VideoState.Stopped Then
                 Try
                     VideoPlayer.ToggleMute()
                     VideoPlayer.Visible = False
@@ -403,7 +403,7 @@ Partial Public Class Form1
 
             ' This undoes the probe playback started above, leaving the video stopped and unmuted
             ' as it was before.
-            If TELVILIOVideo.VideoState = VideoState.Stop Then
+            If TELVILIOVideo.VideoState = VideoState.Stopped Then
                 VideoPlayer.StopVideo()
                 VideoPlayer.Visible = True
                 If VideoPlayer.isMute Then VideoPlayer.ToggleMute()
@@ -456,7 +456,7 @@ Partial Public Class Form1
             m_navigationButton_clicked = True
             stopTimer()
             VideoPlayer.StopVideo()
-            TELVILIOVideo.VideoState = VideoState.Stop
+            TELVILIOVideo.VideoState = VideoState.Stopped
             PlayBT.Image = My.Resources.Resources.Start_2
             ' The track bar and subtitle display are reset to position 0 before the guard is
             ' released.
@@ -580,7 +580,7 @@ Partial Public Class Form1
 
             Try
                 ' Seeking is ignored while stopped.
-                If TELVILIOVideo.VideoState <> VideoState.Stop Then
+                If TELVILIOVideo.VideoState <> VideoState.Stopped Then
                     GoToPosition(VideoPlayer.Position + moveTime)
                 End If
             Catch ex As Exception
@@ -677,7 +677,7 @@ Partial Public Class Form1
             End If
 
             Try
-                If (TELVILIOVideo.VideoState <> VideoState.Stop) Then
+                If (TELVILIOVideo.VideoState <> VideoState.Stopped) Then
                     GoToPosition(VideoPlayer.Position + moveTime)
                 End If
             Catch exception As System.Exception
@@ -721,7 +721,7 @@ Partial Public Class Form1
                 VideoPlayer.setPosition(position_ms)
                 SetTrackBarPosition(position_ms)
 
-            Case VideoState.Mute
+            Case VideoState.Paused
                 If position_ms > TELVILIOVideo.Duration Then Exit Sub
                 VideoPlayer.setPosition(position_ms)
                 TELVILIOVideo.CurrentPosition = position_ms
@@ -742,7 +742,7 @@ Partial Public Class Form1
                 ' The two ToggleMute calls must stay paired or the sound is left off.
                 PlaySleepAndPause()
 
-            Case VideoState.Stop
+            Case VideoState.Stopped
                 ' In the Stop state only the track bar is reset, and the player position is not
                 ' changed.
                 VideoTrackBar.Value = 0
@@ -775,12 +775,12 @@ Partial Public Class Form1
                 If Not setSubtitlePosition(position_ms, index) Then
                     Return False
                 End If
-            Case VideoState.Mute
+            Case VideoState.Paused
                 If Not setSubtitlePosition(position_ms, index) Then
                     Return False
                 End If
                 PlaySleepAndPause()
-            Case VideoState.Stop
+            Case VideoState.Stopped
                 VideoTrackBar.Value = 0
         End Select
 
@@ -822,7 +822,7 @@ Partial Public Class Form1
                                     ByVal index As Integer) As Boolean
         ' In the Stop state, positions past Duration are allowed through.
         If position_ms > TELVILIOVideo.Duration _
-               And TELVILIOVideo.VideoState <> VideoState.Stop Then
+               And TELVILIOVideo.VideoState <> VideoState.Stopped Then
             Return False
         End If
 
@@ -938,7 +938,7 @@ Partial Public Class Form1
         If (TELVILIOVideo.FullFileName.Trim() = "") Then
             Exit Sub
         End If
-        If (TELVILIOVideo.VideoState = VideoState.Stop) Then
+        If (TELVILIOVideo.VideoState = VideoState.Stopped) Then
             Exit Sub
         End If
         StopVideo()

@@ -34,7 +34,7 @@ Public Class VideoClass
 
     Public Sub New()
 
-        m_videoState = VideoState.Stoped
+        m_videoState = VideoState.Stopped
         m_fullfileName = ""
         m_playListPosition = 0
         m_duration = 0.0
@@ -194,32 +194,30 @@ Public Class VideoClass
     ''' </summary>
     Private Function getLikelySubtitlefile() As String
 
-        Dim sep = New Char() {"."c, "-"c, "_"c, " "c, "+"c}
-        Dim movieNameWithoutExtension = Me.FileNameWithoutExtension()
-        Dim movieNameElemente = movieNameWithoutExtension.Split(sep)
+        Dim movieNameParts = Me.FileNameWithoutExtension().Split(HelpClass.Separators)
         Dim di As IO.DirectoryInfo = New IO.DirectoryInfo(Me.Path)
         Dim fis() As IO.FileInfo = di.GetFiles()
 
         Dim result As String = ""
-        Dim maxTreffer As Integer = 0
+        Dim maxHits As Integer = 0
 
         For i As Integer = 0 To fis.Count - 1
 
-            Dim Treffer As Integer = 0
+            Dim hits As Integer = 0
 
             ' The extension comparison is case-sensitive.
             If fis(i).Extension = ".srt" Or fis(i).Extension = ".sub" Then
-                Dim CaptionName = fis(i).Name.Replace(fis(i).Extension, "").Split(HelpClass.Separators)
+                Dim captionNameParts = fis(i).Name.Replace(fis(i).Extension, "").Split(HelpClass.Separators)
 
                 'check if the name is a constains of the movie name.
-                For q As Integer = 0 To movieNameElemente.Count - 1
+                For q As Integer = 0 To movieNameParts.Count - 1
                     ' Every matching pair of name parts counts, so a part repeated in either name
                     ' can add more than 1.
-                    For k As Integer = 0 To CaptionName.Count - 1
+                    For k As Integer = 0 To captionNameParts.Count - 1
                         If _
-                            movieNameElemente(q).Trim().ToUpper() = CaptionName(k).Trim().ToUpper() And _
-                            HelpClass.IsNotBadWord(movieNameElemente(q).Trim()) Then
-                            Treffer += 1
+                            movieNameParts(q).Trim().ToUpper() = captionNameParts(k).Trim().ToUpper() And _
+                            HelpClass.IsNotBadWord(movieNameParts(q).Trim()) Then
+                            hits += 1
                         End If
                     Next
                 Next
@@ -229,20 +227,20 @@ Public Class VideoClass
                 ' parts. For example, 2 shared parts plus the episode match scores 7.
                 If Not Me.m_season = -1 And Not Me.m_episode = -1 Then
                     If Me.m_episode = HelpClass.getEpisode(fis(i).FullName) And Me.m_season = HelpClass.getSeason(fis(i).FullName) Then
-                        Treffer += 5
+                        hits += 5
                     End If
                 End If
 
 
-                If Treffer > maxTreffer Then
+                If hits > maxHits Then
                     result = fis(i).Name
-                    maxTreffer = Treffer
+                    maxHits = hits
                 End If
 
 
             End If
 
-            'Next Untertitel Datei
+            'Next subtitle file
         Next
 
         Return result
@@ -263,15 +261,15 @@ Public Class VideoClass
         End If
 
         Dim fiOld As IO.FileInfo
-        Dim fiNeu As IO.FileInfo
+        Dim fiNew As IO.FileInfo
         Try
             fiOld = New IO.FileInfo(Me.FullFileName)
 
-            fiNeu = New IO.FileInfo(newFilename)
+            fiNew = New IO.FileInfo(newFilename)
             ' MoveTo fails when the target exists, so an existing file at the new name is deleted
             ' first, unless it is the video itself under another letter case.
-            If (fiNeu.Exists AndAlso Not String.Equals(fiOld.FullName, fiNeu.FullName, StringComparison.OrdinalIgnoreCase)) Then
-                fiNeu.Delete() ' File will be moved.
+            If (fiNew.Exists AndAlso Not String.Equals(fiOld.FullName, fiNew.FullName, StringComparison.OrdinalIgnoreCase)) Then
+                fiNew.Delete() ' File will be moved.
             End If
             fiOld.MoveTo(newFilename)
 
@@ -287,7 +285,7 @@ Public Class VideoClass
             Return False
         Finally
             fiOld = Nothing
-            fiNeu = Nothing
+            fiNew = Nothing
         End Try
 
     End Function
@@ -295,12 +293,7 @@ Public Class VideoClass
 End Class
 
 Public Enum VideoState
-    Stoped
+    Stopped
     Playing
     Paused
-    [Stop] = Stoped
-    Stopped = Stoped
-    None = Stoped
-    Pause = Paused
-    Mute = Paused
 End Enum

@@ -40,7 +40,7 @@ Public Class ProgramVideoTests
         Assert.Equal(VideoState.Paused, State)
         Assert.Equal("Paused", f.VideoPlayer.status)
         Click(f, "StopToolStripMenuItem_Click")
-        Assert.Equal(VideoState.Stop, State)
+        Assert.Equal(VideoState.Stopped, State)
         Assert.Equal(0.0, f.VideoPlayer.Position())
 
         ' A video whose duration the player cannot tell plays without blocking the form.

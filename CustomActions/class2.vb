@@ -11,11 +11,11 @@ Imports System.Windows.Forms
 
     Public Overrides Sub Install(ByVal stateSaver As IDictionary)
 
-        Dim vlcch As New VideoPlayers.VLCchecker()
+        Dim vlcChecker As New VideoPlayers.VLCchecker()
         ' Windows Media Player is the fallback; VLC replaces it only when detected.
         Dim player As String = "WMP"
         Dim VideoPlayerName As String = "Windows Media Player"
-        If vlcch.VLCinstallationExists() Then
+        If vlcChecker.VLCinstallationExists() Then
             player = "VLC"
             VideoPlayerName = "VLC"
         End If
@@ -24,13 +24,13 @@ Imports System.Windows.Forms
             Const RegPath As String = "SOFTWARE\Easy Subtitle Synchroniser\"
             ' OpenSubKey returns Nothing if the key is absent, so GetValue then throws and the
             ' Catch reports it.
-            Dim dd As RegistryKey = Registry.LocalMachine.OpenSubKey(RegPath)
-            Dim TargetDir As String = CStr(dd.GetValue("TARGETDIR"))
-            dd.Close()
-            Dim vpsel As New VideoPlayers.ChangeVideoPlayer()
+            Dim appKey As RegistryKey = Registry.LocalMachine.OpenSubKey(RegPath)
+            Dim TargetDir As String = CStr(appKey.GetValue("TARGETDIR"))
+            appKey.Close()
+            Dim playerChanger As New VideoPlayers.ChangeVideoPlayer()
             ' The player name is appended with no separator, e.g. TARGETDIR "C:\TELVILIO\" plus "VLC"
             ' gives "C:\TELVILIO\VLC".
-            Dim ok As Boolean = vpsel.copyFiles(TargetDir + player)
+            Dim ok As Boolean = playerChanger.copyFiles(TargetDir + player)
             If ok Then
                 MessageBox.Show(VideoPlayerName + " is now the default video player for Easy Sybtitles Synchronizer." + Environment.NewLine + _
                 "If you want to change the video player open 'Start>Programs>Easy Sybtitles Synchronizer>Video Player Selector'", "TELVILIO Video Selector", MessageBoxButtons.OK, MessageBoxIcon.Information)

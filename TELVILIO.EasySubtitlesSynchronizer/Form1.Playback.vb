@@ -743,7 +743,7 @@ Partial Public Class Form1
                 PlaySleepAndPause()
 
             Case VideoState.Stopped
-                ' In the Stop state only the track bar is reset, and the player position is not
+                ' In the Stopped state only the track bar is reset, and the player position is not
                 ' changed.
                 VideoTrackBar.Value = 0
         End Select
@@ -770,7 +770,7 @@ Partial Public Class Form1
         Dim position_ms As Integer = getSubtitlePosition(index, start)
         Select Case TELVILIOVideo.VideoState
             Case VideoState.Playing
-                ' setSubtitlePosition refuses positions past Duration. In the Stop state it is not
+                ' setSubtitlePosition refuses positions past Duration. In the Stopped state it is not
                 ' called at all, and only the grid cursor moves.
                 If Not setSubtitlePosition(position_ms, index) Then
                     Return False
@@ -784,7 +784,7 @@ Partial Public Class Form1
                 VideoTrackBar.Value = 0
         End Select
 
-        ' The grid cursor moves even in the Stop state, where the video position is untouched.
+        ' The grid cursor moves even in the Stopped state, where the video position is untouched.
         setNewpositionToDataGrid(index, cell)
         Return True
     End Function
@@ -820,7 +820,7 @@ Partial Public Class Form1
     ''' </remarks>
     Private Function setSubtitlePosition(ByVal position_ms As Integer, _
                                     ByVal index As Integer) As Boolean
-        ' In the Stop state, positions past Duration are allowed through.
+        ' In the Stopped state, positions past Duration are allowed through.
         If position_ms > TELVILIOVideo.Duration _
                And TELVILIOVideo.VideoState <> VideoState.Stopped Then
             Return False
